@@ -1,0 +1,50 @@
+Partial Class MainWindow
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Menu_Edit_MarkAsReadUnread_MarkNewsItemAsRead As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_MarkAsReadUnread_MarkNewsItemAsUnread As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Delete_DeleteCategory As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Delete_DeleteChannel As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Delete_DeleteNewsItem As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Separator2 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_Edit_CopyChannelLink As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_CopyNewsItemLink As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Separator3 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_File_WorkOffline As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_File_Seperator3 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_File_Seperator2 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_File_ImportOPMLFile As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_MarkAsReadUnread_MarkCategoryAsUnread As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_View As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Help As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_Back As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_Forward As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_Stop As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_Refresh As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_Separator1 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_Browse_Separator2 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_Browse_Separator3 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Browser_BackButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_ForwardButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_StopButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_RefreshButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_MailButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_PrintButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_EnclosureButton As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_ChannelHome As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Browser_AttachmentItem As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Browse_ShowInExternalBrowser As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_MoveChannel As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_RenameCategory As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_Edit_Separator4 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents ChannelIcon As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ChannelsImageList As System.Windows.Forms.ImageList
+    Friend WithEvents StretchingPanel As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents ProgressbarPanel As NETXP.Controls.Bars.ProgressPanel
+    Friend WithEvents Menu_View_Next As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_View_Separator1 As NETXP.Controls.Bars.CommandBarSeparatorItem
+    Friend WithEvents Menu_View_Toolbars As NETXP.Controls.Bars.CommandBarButtonItem
+    Friend WithEvents Menu_View_Separator2 As NETXP.Controls.Bars.CommandBarSeparatorItem
+End Class

@@ -66,6 +66,28 @@ Public Module TestFolders
         Return Folder
     End Function
 
+    ''' <summary>
+    ''' A new user folder holding a copy of the shipped _Default folder, as the first run leaves it, and
+    ''' no saved settings.
+    ''' </summary>
+    Public Function ResetUserFolder() As String
+        Dim Folder As String = UserFolder()
+        IO.Directory.Delete(Folder, True)
+        CopyFolder(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "_Default"), Folder)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\WelnoTro", False)
+        Return Folder
+    End Function
+
+    Private Sub CopyFolder(ByVal Source As String, ByVal Target As String)
+        IO.Directory.CreateDirectory(Target)
+        For Each SourceFile As String In IO.Directory.GetFiles(Source)
+            IO.File.Copy(SourceFile, IO.Path.Combine(Target, IO.Path.GetFileName(SourceFile)), True)
+        Next
+        For Each SourceFolder As String In IO.Directory.GetDirectories(Source)
+            CopyFolder(SourceFolder, IO.Path.Combine(Target, IO.Path.GetFileName(SourceFolder)))
+        Next
+    End Sub
+
     Public Function LogText() As String
         Dim Text As String = ""
         For Each LogFile As String In IO.Directory.GetFiles(UserFolder(), "*.log")
@@ -79,9 +101,9 @@ Public Module TestFolders
                "<description>About " & Title & "</description>" & Extra & Items & "</channel></rss>"
     End Function
 
-    Public Function RssItem(ByVal Title As String, ByVal PubDate As String, Optional ByVal Extra As String = "") As String
+    Public Function RssItem(ByVal Title As String, ByVal PubDate As String, Optional ByVal Extra As String = "", Optional ByVal Category As String = "General") As String
         Return "<item><title>" & Title & "</title><link>http://127.0.0.1/news/" & Title & "</link><description>Text of " & Title &
-               "</description><category>General</category><pubDate>" & PubDate & "</pubDate>" & Extra & "</item>"
+               "</description><category>" & Category & "</category><pubDate>" & PubDate & "</pubDate>" & Extra & "</item>"
     End Function
 
 End Module

@@ -12,7 +12,7 @@ Friend Module JetFunctions
         If Registered Then Return
         Registered = True
         For Each FunctionType As Type In GetType(JetFunctions).Assembly.GetTypes()
-            If FunctionType.IsSubclassOf(GetType(SqliteFunction)) Then SqliteFunction.RegisterFunction(FunctionType)
+            If FunctionType.IsSubclassOf(GetType(SqliteFunction)) AndAlso Not FunctionType.IsAbstract Then SqliteFunction.RegisterFunction(FunctionType)
         Next
     End Sub
 
@@ -77,50 +77,62 @@ Friend Class DateAddFunction
     End Function
 End Class
 
+' Day, Month, Year, Hour, Minute and Second: the date's part as VB's DatePart gives it.
+Friend MustInherit Class DatePartFunction
+    Inherits SqliteFunction
+    Private ReadOnly Interval As String
+    Protected Sub New(ByVal Interval As String)
+        Me.Interval = Interval
+    End Sub
+    Public Overrides Function Invoke(ByVal args() As Object) As Object
+        Return Part(args(0), Function(d) DatePart(Interval, d))
+    End Function
+End Class
+
 <SqliteFunction(Name:="DAY", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class DayFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Day)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("d")
+    End Sub
 End Class
 
 <SqliteFunction(Name:="MONTH", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class MonthFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Month)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("m")
+    End Sub
 End Class
 
 <SqliteFunction(Name:="YEAR", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class YearFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Year)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("yyyy")
+    End Sub
 End Class
 
 <SqliteFunction(Name:="HOUR", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class HourFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Hour)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("h")
+    End Sub
 End Class
 
 <SqliteFunction(Name:="MINUTE", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class MinuteFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Minute)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("n")
+    End Sub
 End Class
 
 <SqliteFunction(Name:="SECOND", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Friend Class SecondFunction
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return Part(args(0), Function(d) d.Second)
-    End Function
+    Inherits DatePartFunction
+    Public Sub New()
+        MyBase.New("s")
+    End Sub
 End Class

@@ -7,11 +7,6 @@ Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.ComponentModel
 
-Imports DB = Database.Functions
-Imports RSS = RSS.Functions
-Imports Splash = WelnoTro.Splash
-Imports SaveLoadSettings = SaveLoadSettings.Functions
-
 Partial Public Class MainWindow
     Inherits System.Windows.Forms.Form
 

@@ -13,8 +13,6 @@ Imports System.Drawing.Printing
 Partial Public Class MainWindow
     Inherits System.Windows.Forms.Form
 
-    Public IColorTable As IColorTable
-
     Public ViewMode As String
     ''' <summary>
     ''' SearchQuery and ViewMode start as Nothing. The VB = operator treats Nothing as an empty

@@ -196,4 +196,51 @@ Public Class ImportData
         Next i
     End Sub
 
+    ''' <summary>
+    ''' Fills the "Copy to StickyNews" sub-menus of the Edit menu and the items context menu with an
+    ''' item per StickyNews category, each tagged with its CategoryID. The sub-menus are enabled while a
+    ''' category exists.
+    ''' </summary>
+    Public Sub PlaceStickyNewsCategoryListIntoMenu()
+        MainWindowClass.Menu_Edit_CopyToStickyNews.Items.Clear()
+        MainWindowClass.ItemsContextMenu_CopyToStickyNews.Items.Clear()
+        MainWindowClass.CopyToStickyNewsMenuItem = Nothing
+
+        MainWindowClass.DBFunctions.RetrieveData.RetrieveStickyNewsCategoryList("ReaderApp.ImportData.PlaceStickyNewsCategoryListIntoMenu")
+
+        Dim HasCategories As Boolean = MainWindowClass.DBFunctions.RetrieveData.StickyNewsCategoryListArray IsNot Nothing
+        MainWindowClass.Menu_Edit_CopyToStickyNews.Enabled = HasCategories
+        MainWindowClass.ItemsContextMenu_CopyToStickyNews.Enabled = HasCategories
+        If Not HasCategories Then
+            Exit Sub
+        End If
+
+        ' Each category gets one item in each sub-menu, since a menu item has a single parent.
+        Dim Count As Integer = UBound(MainWindowClass.DBFunctions.RetrieveData.StickyNewsCategoryListArray)
+        ReDim MainWindowClass.CopyToStickyNewsMenuItem(2 * Count - 1)
+        Dim i As Integer
+        For i = 0 To 2 * Count - 1
+            MainWindowClass.CopyToStickyNewsMenuItem(i) = New NETXP.Controls.Bars.CommandBarButtonItem
+            MainWindowClass.CopyToStickyNewsMenuItem(i).Text = MainWindowClass.DBFunctions.RetrieveData.StickyNewsCategoryListArray(i Mod Count + 1).Name
+            MainWindowClass.CopyToStickyNewsMenuItem(i).Tag = MainWindowClass.DBFunctions.RetrieveData.StickyNewsCategoryListArray(i Mod Count + 1).CategoryID
+            AddHandler MainWindowClass.CopyToStickyNewsMenuItem(i).Click, AddressOf CopyToStickyNewsMenuItem_Click
+            If i < Count Then
+                MainWindowClass.Menu_Edit_CopyToStickyNews.Items.Add(MainWindowClass.CopyToStickyNewsMenuItem(i))
+            Else
+                MainWindowClass.ItemsContextMenu_CopyToStickyNews.Items.Add(MainWindowClass.CopyToStickyNewsMenuItem(i))
+            End If
+        Next i
+    End Sub
+
+    ''' <summary>
+    ''' Copies the selected news items into the StickyNews category whose CategoryID the clicked item
+    ''' holds in its Tag.
+    ''' </summary>
+    Private Sub CopyToStickyNewsMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim i As Integer
+        For i = 0 To MainWindowClass.ItemsList.SelectedItems.Count - 1
+            MainWindowClass.DBFunctions.ManageFeeds.CopyToStickyNews(MainWindowClass.DBFunctions.RetrieveData.ItemsListArray(MainWindowClass.ItemsList.SelectedItems(i).Index + 1).ItemID, sender.Tag)
+        Next i
+    End Sub
+
 End Class

@@ -434,7 +434,7 @@ Partial Public Class MainWindow
         End If
         ' The Boolean is saved in its string form, "True" or "False", under the application's
         ' settings key.
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowLeftPanel", CType(Menu_View_ShowLeftPanel.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowLeftPanel", CType(Menu_View_ShowLeftPanel.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Sub Menu_View_Toolbars_ShowStandardToolbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_Toolbars_ShowStandardToolbar.Click
         If Menu_View_Toolbars_ShowStandardToolbar.Checked = True Then
@@ -444,7 +444,7 @@ Partial Public Class MainWindow
             Menu_View_Toolbars_ShowStandardToolbar.Checked = True
             StandardToolbar.Visible = True
         End If
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowStandardToolbar", CType(Menu_View_Toolbars_ShowStandardToolbar.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowStandardToolbar", CType(Menu_View_Toolbars_ShowStandardToolbar.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Sub Menu_View_Toolbars_ShowFilterToolbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_Toolbars_ShowFilterToolbar.Click
         If Menu_View_Toolbars_ShowFilterToolbar.Checked = True Then
@@ -454,7 +454,7 @@ Partial Public Class MainWindow
             Menu_View_Toolbars_ShowFilterToolbar.Checked = True
             FilterToolbar.Visible = True
         End If
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowFilterToolbar", CType(Menu_View_Toolbars_ShowFilterToolbar.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowFilterToolbar", CType(Menu_View_Toolbars_ShowFilterToolbar.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Private Sub Menu_View_Sort_Title_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortTitle.Click, Menu_View_Sort_Title.Click
         ' Title and date sort exclude each other. Both keys are rewritten so the saved pair
@@ -464,8 +464,8 @@ Partial Public Class MainWindow
         FilterToolbar_SortButton_SortTitle.Checked = True
         FilterToolbar_SortButton_SortDate.Checked = False
 
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Sort_Date_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortDate.Click, Menu_View_Sort_Date.Click
@@ -474,8 +474,8 @@ Partial Public Class MainWindow
         FilterToolbar_SortButton_SortTitle.Checked = False
         FilterToolbar_SortButton_SortDate.Checked = True
 
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Sort_Descending_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortDescending.Click, Menu_View_Sort_Descending.Click
@@ -483,14 +483,14 @@ Partial Public Class MainWindow
         ' they agreed before. The menu item's state is the one saved.
         Menu_View_Sort_Descending.Checked = Not Menu_View_Sort_Descending.Checked
         FilterToolbar_SortButton_SortDescending.Checked = Not FilterToolbar_SortButton_SortDescending.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDescending", CType(Menu_View_Sort_Descending.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDescending", CType(Menu_View_Sort_Descending.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideReadNewsItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideReadNewsItems.Click, Menu_View_Filters_HideReadNewsItems.Click
         ' Same paired toggle as the sort order; the menu item's state is the one saved.
         Menu_View_Filters_HideReadNewsItems.Checked = Not Menu_View_Filters_HideReadNewsItems.Checked
         FilterToolbar_FiltersButton_HideReadNewsItems.Checked = Not FilterToolbar_FiltersButton_HideReadNewsItems.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideReadNewsItems", CType(Menu_View_Filters_HideReadNewsItems.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideReadNewsItems", CType(Menu_View_Filters_HideReadNewsItems.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideNewsItemsOlderThan1Day_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Day.Click, Menu_View_Filters_HideNewsItemsOlderThan1Day.Click
@@ -500,8 +500,8 @@ Partial Public Class MainWindow
         ' both keys are rewritten so the stored pair matches the menus.
         Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked = False
         FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Week.Checked = False
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Day", CType(Menu_View_Filters_HideNewsItemsOlderThan1Day.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Week", CType(Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Day", CType(Menu_View_Filters_HideNewsItemsOlderThan1Day.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Week", CType(Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideNewsItemsOlderThan1Week_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Week.Click, Menu_View_Filters_HideNewsItemsOlderThan1Week.Click
@@ -511,14 +511,14 @@ Partial Public Class MainWindow
         FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Day.Checked = False
         Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked = Not Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked
         FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Week.Checked = Not FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Week.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Day", CType(Menu_View_Filters_HideNewsItemsOlderThan1Day.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Week", CType(Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Day", CType(Menu_View_Filters_HideNewsItemsOlderThan1Day.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsOlderThan1Week", CType(Menu_View_Filters_HideNewsItemsOlderThan1Week.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideStickyNewsItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideStickyNewsItems.Click, Menu_View_Filters_HideStickyNewsItems.Click
         Menu_View_Filters_HideStickyNewsItems.Checked = Not Menu_View_Filters_HideStickyNewsItems.Checked
         FilterToolbar_FiltersButton_HideStickyNewsItems.Checked = Not FilterToolbar_FiltersButton_HideStickyNewsItems.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideStickyNewsItems", CType(Menu_View_Filters_HideStickyNewsItems.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideStickyNewsItems", CType(Menu_View_Filters_HideStickyNewsItems.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideNewsItemsWithoutEnclosures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Click, Menu_View_Filters_HideNewsItemsWithoutAttachments.Click
@@ -526,7 +526,7 @@ Partial Public Class MainWindow
         FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Checked = Not FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Checked
         ' Saved under the key "HideNewsItemsWithoutEnclosures", not the Attachments name the
         ' controls use.
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsWithoutEnclosures", CType(Menu_View_Filters_HideNewsItemsWithoutAttachments.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsWithoutEnclosures", CType(Menu_View_Filters_HideNewsItemsWithoutAttachments.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_ChannelProperties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_ChannelProperties.Click, ChannelsContextMenu_ChannelProperties.Click
@@ -541,7 +541,7 @@ Partial Public Class MainWindow
     ''' </summary>
     Private Sub FilterToolbar_DisableFiltersButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_DisableFiltersButton.Click
         FilterToolbar_DisableFiltersButton.Checked = Not FilterToolbar_DisableFiltersButton.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("DisableFilters", CType(FilterToolbar_DisableFiltersButton.Checked, String), 0, "", "Software\Dranefen WebNews\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("DisableFilters", CType(FilterToolbar_DisableFiltersButton.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_Browse_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Browse_Back.Click
@@ -592,6 +592,71 @@ Partial Public Class MainWindow
         ' Show register window
         Dim RegisterDialog As New RegisterWindow
         RegisterDialog.ShowDialog(Me)
+    End Sub
+    ''' <summary>
+    ''' The Add New Channel wizard, shown in the Channels view.
+    ''' </summary>
+    Private Sub Menu_File_New_NewChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewChannel.Click
+        If ViewMode <> "Channels" Then ChannelsTab_Click(sender, e)
+        Dim AddNewChannelWindow As New AddNewChannel
+        AddNewChannelWindow.ShowDialog(Me)
+    End Sub
+    ''' <summary>
+    ''' AddNewCategory adds to the view that ViewMode names, so the StickyNews view is shown first.
+    ''' </summary>
+    Private Sub Menu_File_New_NewStickyNewsCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewStickyNewsCategory.Click
+        If ViewMode <> "StickyNews" Then StickyNewsTab_Click(sender, e)
+        Dim AddNewCategoryWindow As New AddNewCategory
+        AddNewCategoryWindow.ShowDialog(Me)
+    End Sub
+    Private Sub Menu_File_Update_UpdateAllChannels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateAllChannels.Click
+        ' The window updates the channels that are due and leaves the marker file for UpdateTimer_Tick.
+        Dim UpdateAllChannelsWindow As New UpdateWindow
+        UpdateAllChannelsWindow.varUpdateCurrentChannel = False
+        UpdateAllChannelsWindow.ShowDialog(Me)
+    End Sub
+    ''' <summary>
+    ''' Marks the selected channel as read. ChannelList_SelectedIndexChanged calls it with the Tag
+    ''' "DoNotAskForConfirmation" before it updates CurrentChannelsListIndex, so the channel is the
+    ''' list's selection.
+    ''' </summary>
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkChannelAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkChannelAsRead.Click
+        If ChannelList.SelectedIndices.Count = 0 Then Exit Sub
+        Dim ChannelIndex As Integer = ChannelList.SelectedIndices(0)
+        If ConfirmMark(Menu_Edit_MarkAsReadUnread_MarkChannelAsRead, 1, "Are you sure you would like to mark this channel as read?") = False Then Exit Sub
+
+        DBFunctions.ManageFeeds.MarkChannelAsReadUnread(DBFunctions.RetrieveData.ChannelListArray(ChannelIndex + 1).ChannelID, True, "ReaderApp.MainWindow.Menu_Edit_MarkAsReadUnread_MarkChannelAsRead")
+        InstanceReferences.UpdateGUIClass.UpdateUnreadItemsCounters(ChannelList)
+        If ViewMode = "Channels" And ChannelIndex = CurrentChannelsListIndex Then MarkItemsListRows(True)
+    End Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead.Click
+        If CurrentStickyNewsCategoryListIndex = -1 Then Exit Sub
+        If ConfirmMark(Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead, 0, "Are you sure you would like to mark this category as read?") = False Then Exit Sub
+
+        DBFunctions.ManageFeeds.MarkStickyNewsCategoryAsReadUnread(DBFunctions.RetrieveData.StickyNewsCategoryListArray(CurrentStickyNewsCategoryListIndex + 1).CategoryID, True, "ReaderApp.MainWindow.Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead")
+        InstanceReferences.UpdateGUIClass.UpdateUnreadItemsCounters(StickyNewsCategoryList)
+        If ViewMode = "StickyNews" Then MarkItemsListRows(True)
+    End Sub
+    ''' <summary>
+    ''' True when the action may go on: confirmation number Confirmation of the Preferences list is
+    ''' unchecked, the user agrees, or the item's Tag is "DoNotAskForConfirmation". The Tag is
+    ''' cleared.
+    ''' </summary>
+    Private Function ConfirmMark(ByVal Item As CommandBarButtonItem, ByVal Confirmation As Integer, ByVal Question As String) As Boolean
+        Dim Ask As Boolean = (Item.Tag <> "DoNotAskForConfirmation")
+        Item.Tag = ""
+        If Ask And objPreferencesWindow.PW_lstGeneral_Confirmations.GetItemChecked(Confirmation) = True Then
+            Return MsgBox(Question, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes
+        End If
+        Return True
+    End Function
+    ''' <summary>
+    ''' Shows every row of the items list as read or unread, leaving the lists' counts alone.
+    ''' </summary>
+    Private Sub MarkItemsListRows(ByVal MarkAsRead As Boolean)
+        For i As Integer = 0 To ItemsList.Items.Count - 1
+            InstanceReferences.UpdateGUIClass.MarkItemAsReadUnreadInListview(i, -1, MarkAsRead, ChannelList, False)
+        Next i
     End Sub
     Private Sub Menu_Help_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Help_About.Click
         ' Show about window

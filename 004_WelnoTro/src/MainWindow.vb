@@ -27,6 +27,98 @@ Partial Public Class MainWindow
     ''' </summary>
     Public CopyToStickyNewsMenuItem() As CommandBarButtonItem
 
+    ''' <summary>
+    ''' The first run shows the Welcome wizard, an unregistered copy the trial information; then the
+    ''' saved choices are restored, the lists filled and the window enabled.
+    ''' </summary>
+    Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Icon = New System.Drawing.Icon(Me.GetType, "AppIcon.ico")
+
+        If Not IO.Directory.Exists(GetFolderPath(SpecialFolder.LocalApplicationData) & "\WelnoTro\") Then
+            Dim WelcomeWizard As New Welcome
+            WelcomeWizard.ShowDialog()
+        End If
+
+        If Register.DecryptLicenseKey(SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseKey", "", "Software\WelnoTro\Settings", False)) <> SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseName", "", "Software\WelnoTro\Settings", False) Then
+            ' The 21-day trial that the item page's notice names, counted from the program file's date.
+            Dim TrialWindow As New TrialInformation
+            TrialWindow.OI_lblDaysLeft.Text = Replace(TrialWindow.OI_lblDaysLeft.Text, "??", CStr(Math.Max(0, 21 - DateDiff(DateInterval.Day, New IO.FileInfo(Application.ExecutablePath).CreationTime, Now))))
+            TrialWindow.ShowDialog()
+        End If
+
+        RestoreChecked("ShowLeftPanel", Menu_View_ShowLeftPanel)
+        LeftPane.Visible = Menu_View_ShowLeftPanel.Checked
+        RestoreChecked("ShowStandardToolbar", Menu_View_Toolbars_ShowStandardToolbar)
+        StandardToolbar.Visible = Menu_View_Toolbars_ShowStandardToolbar.Checked
+        RestoreChecked("ShowFilterToolbar", Menu_View_Toolbars_ShowFilterToolbar)
+        FilterToolbar.Visible = Menu_View_Toolbars_ShowFilterToolbar.Checked
+        RestoreChecked("SortTitle", Menu_View_Sort_Title, FilterToolbar_SortButton_SortTitle)
+        RestoreChecked("SortDate", Menu_View_Sort_Date, FilterToolbar_SortButton_SortDate)
+        RestoreChecked("SortDescending", Menu_View_Sort_Descending, FilterToolbar_SortButton_SortDescending)
+        RestoreChecked("HideReadNewsItems", Menu_View_Filters_HideReadNewsItems, FilterToolbar_FiltersButton_HideReadNewsItems)
+        RestoreChecked("HideNewsItemsOlderThan1Day", Menu_View_Filters_HideNewsItemsOlderThan1Day, FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Day)
+        RestoreChecked("HideNewsItemsOlderThan1Week", Menu_View_Filters_HideNewsItemsOlderThan1Week, FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Week)
+        RestoreChecked("HideStickyNewsItems", Menu_View_Filters_HideStickyNewsItems, FilterToolbar_FiltersButton_HideStickyNewsItems)
+        RestoreChecked("HideNewsItemsWithoutEnclosures", Menu_View_Filters_HideNewsItemsWithoutAttachments, FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments)
+        RestoreChecked("DisableFilters", FilterToolbar_DisableFiltersButton)
+        RestoreChecked("WorkOffline", Menu_File_WorkOffline)
+
+        ' The Preferences window's controls, from the keys that its SavePreferencesWindowSettings writes.
+        With objPreferencesWindow
+            For Each Setting As CheckBox In New CheckBox() {.PW_chkGeneral_HideTrayIcon, .PW_chkGeneral_ShowDesktopAlert, .PW_chkGeneral_RememberLastOpenedChannel, _
+                    .PW_chkReading_SingleKeyReadingUsingSpacebar, .PW_chkReading_AutomaticallyGoToNextUnreadItem, .PW_chkReading_OpenItemLinkInsteadOfDescription, _
+                    .PW_chkReading_AutomaticallyMarkChannelAsRead, .PW_chkAppearance_ShowGridLines, .PW_chkAdvanced_BlockAccessToUnsafeEnclosures}
+                ' Each key is the control's name after its "PW_chkSection_" prefix.
+                Setting.Checked = CBool(SaveLoadSettingsFunctions.LoadSettings.LoadSetting(Mid(Setting.Name, InStr(4, Setting.Name, "_") + 1), Setting.Checked, "Software\WelnoTro\Settings", False))
+            Next
+            .PW_Advanced_numMaximumNumberOfItems.Value = SaveLoadSettingsFunctions.LoadSettings.LoadSetting("MaximumNumberOfItems", .PW_Advanced_numMaximumNumberOfItems.Value, "Software\WelnoTro\Settings", False)
+            .PW_Advanced_numUpdateFrequency.Value = SaveLoadSettingsFunctions.LoadSettings.LoadSetting("UpdateFrequency", .PW_Advanced_numUpdateFrequency.Value, "Software\WelnoTro\Settings", False)
+            ' Saved as the checked positions, each followed by a comma ("0,3,"); with none checked the
+            ' setting holds 0, which has no comma and so checks nothing.
+            Dim Confirmations As String = CStr(SaveLoadSettingsFunctions.LoadSettings.LoadSetting("Confirmations", "None", "Software\WelnoTro\Settings", False))
+            If Confirmations <> "None" Then
+                Dim Checked As String() = Split(Confirmations, ",")
+                For i As Integer = 0 To .PW_lstGeneral_Confirmations.Items.Count - 1
+                    .PW_lstGeneral_Confirmations.SetItemChecked(i, Array.IndexOf(Checked, CStr(i)) <> -1 And Array.IndexOf(Checked, CStr(i)) < UBound(Checked))
+                Next
+            End If
+            ItemsList.GridLines = .PW_chkAppearance_ShowGridLines.Checked
+        End With
+
+        ImportData.PlaceCategoryListIntoComboBox(ChannelCategoriesCombo)
+        ImportData.PlaceStickyNewsCategoryListIntoMenu()
+        ViewMode = "Channels"
+        UpdateGUI.UpdateViewModeGUI(ViewMode)
+
+        Me.Enabled = True
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    ''' <summary>Sets each item's check from the saved setting; the first item's check is the default.</summary>
+    Private Sub RestoreChecked(ByVal Key As String, ByVal ParamArray Items() As CommandBarButtonItem)
+        Dim Checked As Boolean = CBool(SaveLoadSettingsFunctions.LoadSettings.LoadSetting(Key, Items(0).Checked, "Software\WelnoTro\Settings", False))
+        For Each Item As CommandBarButtonItem In Items
+            Item.Checked = Checked
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The Preferences window's Close button only hides it, so its settings are saved here.
+    ''' </summary>
+    Private Sub MainWindow_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
+        objPreferencesWindow.SavePreferencesWindowSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the items pane at ItemsPanePercentageUsed of the right pane, and the lists' second
+    ''' column filling their width.
+    ''' </summary>
+    Private Sub MainWindow_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        If ItemsPane Is Nothing Then Exit Sub
+        ItemsPane.Height = CInt(RightPane.Height * ItemsPanePercentageUsed / 100)
+        VerticalSplitter_SplitterMoved(sender, Nothing)
+    End Sub
+
 #Region " Windows Form Designer generated code "
 
     ''' <summary>

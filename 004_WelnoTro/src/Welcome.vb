@@ -275,8 +275,8 @@ skip:
                     WW_lblCurrentChannel.Text = "Current Channel: " & CurrentCategory(intChannelLoop).Title
                     DBFunctions.ManageFeeds.AddNewChannel(CurrentCategory(intChannelLoop).Link, "", 0, False, "ReaderApp.Welcome.AddChannels.Sub1")
                     ' The call with title and category runs only when the AddNewChannelError
-                    ' flag on MainWindowClass.DBFunctions is not set.
-                    If Not (MainWindowClass.DBFunctions.ManageFeeds.AddNewChannelError) Then DBFunctions.ManageFeeds.AddNewChannel(CurrentCategory(intChannelLoop).Link, CurrentCategory(intChannelLoop).Title, DBFunctions.RetrieveData.CategoryListArray(UBound(DBFunctions.RetrieveData.CategoryListArray)).CategoryID, True, "ReaderApp.Welcome.AddChannels.Sub2")
+                    ' flag of this DBFunctions is not set.
+                    If Not (DBFunctions.ManageFeeds.AddNewChannelError) Then DBFunctions.ManageFeeds.AddNewChannel(CurrentCategory(intChannelLoop).Link, CurrentCategory(intChannelLoop).Title, DBFunctions.RetrieveData.CategoryListArray(UBound(DBFunctions.RetrieveData.CategoryListArray)).CategoryID, True, "ReaderApp.Welcome.AddChannels.Sub2")
                 End If
                 ' This advances once for every channel visited, ticked or not.
                 WW_ProgressBar.Value = (WW_ProgressBar.Value + 1)

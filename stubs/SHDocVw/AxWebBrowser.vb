@@ -102,6 +102,7 @@ Namespace AxSHDocVw
             Catch
             End Try
             Text = Page
+            [Select](0, 0)
 
             RaiseEvent ProgressChange(Me, New DWebBrowserEvents2_ProgressChangeEvent With {.progress = 1, .progressMax = 1})
             RaiseEvent NavigateComplete2(Me, New DWebBrowserEvents2_NavigateComplete2Event With {.uRL = URL})

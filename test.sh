@@ -5,6 +5,6 @@ cd "$(dirname "$0")"
 dotnet build WelnoTro.slnx
 export HOME=$(mktemp -d) MONO_IOMAP=all
 cd tests/bin/Debug/net48
-xvfb-run -a mono xunit.console.exe Tests.dll -parallel none | tee "$HOME/xunit.txt"
+timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none | tee "$HOME/xunit.txt"
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$HOME/xunit.txt" |
   awk '{ print $1 - $2 - $3 - $4 " passed, " $2 + $3 " failed, " $4 " skipped" }'

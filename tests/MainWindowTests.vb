@@ -1,0 +1,351 @@
+Imports Xunit
+Imports System.Windows.Forms
+Imports WelnoTro
+Imports NETXP.Controls.Bars
+
+''' <summary>MainWindow as the start builds it, on a user folder that the first run has filled.</summary>
+Public Class MainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = ResetUserFolder()
+    Private ReadOnly Server As New FeedServer
+    Private ReadOnly Answers As Dialogs = New Dialogs().WhenShown(Of TrialInformation)(Sub(t) t.OI_cmdStart.PerformClick())
+    Private Window As MainWindow
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Window IsNot Nothing AndAlso Not Window.IsDisposed Then Window.Close()
+        Answers.Dispose()
+        Server.Dispose()
+    End Sub
+
+    Private Function Start() As MainWindow
+        If Window IsNot Nothing AndAlso Not Window.IsDisposed Then Window.Close()
+        Window = New MainWindow
+        Window.Show()
+        Application.DoEvents()
+        Return Window
+    End Function
+
+    ''' <summary>A category "News" with the channel /feed.xml (three items), added before the start.</summary>
+    Private Sub AddNewsChannel()
+        Server.Pages("/feed.xml") = RssFeed("Daily",
+            RssItem("Winter", "Wed, 31 Dec 2025 10:00:00 GMT") &
+            RssItem("January", "Mon, 05 Jan 2026 10:00:00 GMT", "<enclosure url=""http://127.0.0.1/a.mp3"" length=""1"" type=""audio/mpeg"" />", "Other") &
+            RssItem("November", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        Dim Setup As New DB.Functions
+        Setup.ManageFeeds.AddNewCategory("News")
+        Setup.ManageFeeds.AddNewCategory("Sports")
+        Setup.ManageFeeds.AddNewChannel(Server.Url("/feed.xml"), "Daily", 1, False, "Test")
+        Setup.ManageFeeds.AddNewChannel(Server.Url("/feed.xml"), "Daily", 1, True, "Test")
+    End Sub
+
+    ''' <summary>Starts, then chooses the category News and the channel Daily.</summary>
+    Private Function StartInChannel() As MainWindow
+        AddNewsChannel()
+        Start()
+        Window.ChannelCategoriesCombo.SelectedIndex = 0
+        Window.ChannelList.Items(0).Selected = True
+        Application.DoEvents()
+        Return Window
+    End Function
+
+    Private Shared Sub Click(ByVal Item As CommandBarItem)
+        Item.ToolItem.PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    Private Function Titles() As String()
+        Return Window.ItemsList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+    End Function
+
+    Private Function UnreadInDatabase() As Integer
+        Dim Count As Integer = 0
+        Window.DBFunctions.RetrieveData.RetrieveChannelList(1, "Test")
+        For i As Integer = 1 To UBound(Window.DBFunctions.RetrieveData.ChannelListArray)
+            Count += Window.DBFunctions.RetrieveData.ChannelListArray(i).UnreadItems
+        Next
+        Return Count
+    End Function
+
+    <Fact>
+    Public Sub FirstRunCopiesDefaultsAndImportsTickedChannel()
+        IO.Directory.Delete(Folder, True)
+        Server.Pages("/first.xml") = RssFeed("First", RssItem("Hello", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        Answers.WhenShown(Of Welcome)(
+            Sub(Wizard)
+                Wizard.News(1).Link = Server.Url("/first.xml")
+                Wizard.News(1).Checked = True
+                Wizard.WW_cmdNext.PerformClick()
+                Wizard.WW_cmdNext.PerformClick()
+                Dialogs.WaitFor(Function() Wizard.WW_cmdNext.Enabled, 30)
+                Wizard.WW_cmdNext.PerformClick()
+            End Sub)
+
+        Start()
+
+        Assert.Equal({"Your selected channels have been imported successfully!"}, Answers.Messages)
+        Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Database", "Database.twn")))
+        Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "Templates", "Default.html")))
+        Assert.Equal({"News"}, Window.ChannelCategoriesCombo.Items.Cast(Of String))
+        Window.ChannelCategoriesCombo.SelectedIndex = 0
+        Assert.Equal("BBC News (1)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.True(Window.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub BrowsesCategoryChannelAndItem()
+        StartInChannel()
+
+        Assert.Equal("Daily (3)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.Equal({"November", "January", "Winter"}, Titles())
+        Assert.Equal(0, Window.ItemsList.Items(0).ImageIndex)
+
+        Window.ItemsList.Items(0).Selected = True
+        Click(Window.ItemsList)
+
+        Dim Page As String = IO.Path.Combine(Folder, "Cache", Window.DBFunctions.RetrieveData.ItemsListArray(1).ItemID & ".html")
+        Assert.True(IO.File.Exists(Page))
+        Assert.Contains("Text of November", Window.BrowserControl.Text)
+        Assert.Equal(1, Window.ItemsList.Items(0).ImageIndex)
+        Assert.False(Window.ItemsList.Items(0).Font.Bold)
+        Assert.Equal("Daily (2)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.Equal(2, UnreadInDatabase())
+    End Sub
+
+    <Fact>
+    Public Sub SearchListsMatchingItems()
+        AddNewsChannel()
+        Start()
+
+        Click(Window.SearchTab)
+        Window.SearchTextbox.Text = "uar"
+        Window.SearchButton.PerformClick()
+
+        Assert.True(Window.SearchPanel.Visible)
+        Assert.Equal("» New Search", Window.QuickLinkLabel1.Text)
+        Assert.Equal({"January"}, Titles())
+        Assert.Equal("Search Results (uar)", Window.ItemsHeaderLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AddsStickyNewsCategoryCopiesAndListsIt()
+        StartInChannel()
+        Answers.WhenShown(Of AddNewCategory)(Sub(d)
+                                                  d.NC_txtCategoryName.Text = "Keep"
+                                                  d.NC_cmdOk.PerformClick()
+                                              End Sub)
+        Click(Window.Menu_File_New_NewStickyNewsCategory)
+        Assert.Equal("Keep", Window.StickyNewsCategoryList.Items(0).SubItems(1).Text)
+        Assert.True(Window.Menu_Edit_CopyToStickyNews.Enabled)
+
+        Click(Window.ChannelsTab)
+        Window.ItemsList.Items(0).Selected = True
+        Window.ItemsList.Items(1).Selected = True
+        Click(Window.Menu_Edit_CopyToStickyNews.Items(0))
+
+        Click(Window.StickyNewsTab)
+        Assert.Equal("Keep (2)", Window.StickyNewsCategoryList.Items(0).SubItems(1).Text)
+        Window.StickyNewsCategoryList.Items(0).Selected = True
+        Application.DoEvents()
+        Assert.Equal({"November", "January"}, Titles())
+        Assert.Equal("» Mark All Items Read", Window.QuickLinkLabel2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SortAndFilterChangeTheListAndAreKept()
+        StartInChannel()
+
+        Click(Window.Menu_View_Sort_Title)
+        Assert.Equal({"Winter", "November", "January"}, Titles())
+
+        Window.ItemsList.Items(1).Selected = True
+        Click(Window.ItemsList)
+        Click(Window.FilterToolbar_FiltersButton_HideReadNewsItems)
+        Assert.Equal({"Winter", "January"}, Titles())
+
+        Start()
+        Assert.True(Window.Menu_View_Sort_Title.Checked)
+        Assert.True(Window.FilterToolbar_SortButton_SortTitle.Checked)
+        Assert.False(Window.Menu_View_Sort_Date.Checked)
+        Assert.True(Window.Menu_View_Filters_HideReadNewsItems.Checked)
+        Window.ChannelCategoriesCombo.SelectedIndex = 0
+        Window.ChannelList.Items(0).Selected = True
+        Application.DoEvents()
+        Assert.Equal({"Winter", "January"}, Titles())
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesAreSavedAndRestored()
+        Start()
+        With Window.objPreferencesWindow
+            .PW_chkAppearance_ShowGridLines.Checked = True
+            .PW_chkReading_OpenItemLinkInsteadOfDescription.Checked = True
+            .PW_Advanced_numUpdateFrequency.Value = 45
+            For i As Integer = 0 To .PW_lstGeneral_Confirmations.Items.Count - 1
+                .PW_lstGeneral_Confirmations.SetItemChecked(i, i = 1 Or i = 4)
+            Next
+        End With
+        Window.Close()
+
+        Start()
+
+        With Window.objPreferencesWindow
+            Assert.True(.PW_chkAppearance_ShowGridLines.Checked)
+            Assert.True(.PW_chkReading_OpenItemLinkInsteadOfDescription.Checked)
+            Assert.Equal(45D, .PW_Advanced_numUpdateFrequency.Value)
+            Assert.Equal({1, 4}, .PW_lstGeneral_Confirmations.CheckedIndices.Cast(Of Integer))
+        End With
+        Assert.True(Window.ItemsList.GridLines)
+    End Sub
+
+    <Fact>
+    Public Sub AddNewChannelWizardTakesAFeedAddress()
+        AddNewsChannel()
+        Server.Pages("/other.xml") = RssFeed("Other Feed", RssItem("Story", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        Start()
+        Window.ChannelCategoriesCombo.SelectedIndex = 1
+        Answers.WhenShown(Of AddNewChannel)(
+            Sub(Wizard)
+                Wizard.ANC_optEnterURL.Checked = True
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_txtEnterFeedURL.Text = Server.Url("/other.xml")
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Assert.Equal("Other Feed", Wizard.ANC_txtEnterFeedTitle.Text)
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_cmdNextButton.PerformClick()
+            End Sub)
+
+        Click(Window.Menu_File_New_NewChannel)
+
+        Assert.Equal("Sports", Window.ChannelCategoriesCombo.Text)
+        Assert.Equal("Other Feed (1)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.True(Window.ChannelList.Items(0).Selected)
+    End Sub
+
+    <Fact>
+    Public Sub AddNewChannelWizardFindsAPagesFeeds()
+        Server.Pages("/other.xml") = RssFeed("Other Feed", RssItem("Story", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        Server.Pages("/site") = "<html><head><link rel=""alternate"" type=""application/rss+xml"" title=""Site News"" href=""" & Server.Url("/other.xml") & """></head><body></body></html>"
+        AddNewsChannel()
+        Start()
+        Window.ChannelCategoriesCombo.SelectedIndex = 0
+        Dim Found As String = ""
+        Answers.WhenShown(Of AddNewChannel)(
+            Sub(Wizard)
+                Wizard.ANC_optCheckWebsite.Checked = True
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_txtEnterWebsiteURL.Text = Server.Url("/site")
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Found = Wizard.ANC_lvwWebfeedsFound.Items(0).Text
+                Wizard.ANC_lvwWebfeedsFound.Items(0).Selected = True
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_cmdNextButton.PerformClick()
+            End Sub)
+
+        Click(Window.Menu_File_New_NewChannel)
+
+        Assert.Equal("Site News", Found)
+        Assert.Equal({"Daily (3)", "Other Feed (1)"}, Window.ChannelList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+    End Sub
+
+    <Fact>
+    Public Sub DialogsDoTheirJobs()
+        StartInChannel()
+
+        Answers.WhenShown(Of RenameCategory)(Sub(d)
+                                                  d.RC_txtNewCategoryName.Text = "Headlines"
+                                                  d.RC_cmdOk.PerformClick()
+                                              End Sub)
+        Click(Window.Menu_Edit_RenameCategory)
+        Assert.Equal("Headlines", Window.ChannelCategoriesCombo.Items(0))
+
+        Answers.WhenShown(Of ChannelProperties)(Sub(d)
+                                                     d.CP_txtChannelTitle.Text = "Renamed"
+                                                     d.CP_cmdApplySettings.PerformClick()
+                                                     d.CP_cmdClose.PerformClick()
+                                                 End Sub)
+        Click(Window.Menu_View_ChannelProperties)
+        Window.DBFunctions.RetrieveData.RetrieveChannelProperties(1, "Test")
+        Assert.Equal("Renamed", Window.DBFunctions.RetrieveData.ChannelPropertiesArray(0).Title)
+
+        Answers.WhenShown(Of MoveChannel)(Sub(d)
+                                               d.MC_cmbChooseNewFeedCategory.SelectedIndex = 1
+                                               d.MC_cmdOk.PerformClick()
+                                           End Sub)
+        Click(Window.Menu_Edit_MoveChannel)
+        Window.ChannelCategoriesCombo.SelectedIndex = 1
+        Assert.Equal("Renamed (3)", Window.ChannelList.Items(0).SubItems(1).Text)
+
+        Dim AboutShown As Boolean = False
+        Answers.WhenShown(Of AboutWindow)(Sub(d)
+                                               AboutShown = True
+                                               d.AW_cmdOk.PerformClick()
+                                           End Sub)
+        Click(Window.Menu_Help_About)
+        Assert.True(AboutShown)
+    End Sub
+
+    <Fact>
+    Public Sub RegisterRefusesAWrongKey()
+        Start()
+        Answers.WhenShown(Of RegisterWindow)(Sub(d)
+                                                  d.RW_txtLicenseName.Text = "Some Body"
+                                                  d.RW_txtLicenseKey.Text = "mikyojwub"
+                                                  d.RW_cmdRegister.PerformClick()
+                                                  d.Close()
+                                              End Sub)
+
+        Click(Window.Menu_Help_Register)
+
+        Assert.Contains(Answers.Messages, Function(m) m.StartsWith("Invalid License Name and/or License Key entered!"))
+        Assert.Equal("", Window.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseName", ""))
+        Assert.Equal("", Window.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseKey", ""))
+    End Sub
+
+    <Fact>
+    Public Sub DeletesANewsItemAndAChannel()
+        StartInChannel()
+        Answers.MessageButton = "Yes"
+
+        Window.ItemsList.Items(2).Selected = True
+        Click(Window.Menu_Edit_Delete_DeleteNewsItem)
+        Assert.Equal({"November", "January"}, Titles())
+        Assert.Equal("Daily (2)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.Equal(2, UnreadInDatabase())
+
+        Click(Window.Menu_Edit_Delete_DeleteChannel)
+        Assert.Equal(0, Window.ChannelList.Items.Count)
+        Window.DBFunctions.RetrieveData.RetrieveChannelList(1, "Test")
+        Assert.Null(Window.DBFunctions.RetrieveData.ChannelListArray)
+    End Sub
+
+    <Fact>
+    Public Sub AddressBarGoNavigatesAndKeepsEachAddressOnce()
+        Start()
+        Window.Browser_AddressBar.ComboText = "http://127.0.0.1/page"
+
+        Click(Window.Browser_GoButton)
+        Click(Window.Browser_GoButton)
+
+        Assert.Equal("http://127.0.0.1/page", Window.BrowserControl.LocationURL)
+        Assert.Single(Window.Browser_AddressBar.Items.Cast(Of String), "http://127.0.0.1/page")
+    End Sub
+
+    <Fact>
+    Public Sub INIFilesGivesTheDefaultForWhatIsMissing()
+        Dim INI As New INIFiles
+        Dim File As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "_Default", "Webfeeds", "International.ini")
+
+        Assert.Equal("1", INI.ReadFromINI(File, "Sport", "Count", "0"))
+        Assert.Equal("none", INI.ReadFromINI(File & ".missing", "Sport", "Count", "none"))
+        Assert.Equal("none", INI.ReadFromINI(File, "NoSection", "Count", "none"))
+        Assert.Equal("none", INI.ReadFromINI(File, "Sport", "NoKey", "none"))
+    End Sub
+
+End Class

@@ -593,10 +593,41 @@ Partial Public Class MainWindow
         Dim RegisterDialog As New RegisterWindow
         RegisterDialog.ShowDialog(Me)
     End Sub
+    Private Sub Menu_File_New_NewCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewCategory.Click, StandardToolbar_NewButton_NewCategory.Click
+        ' AddNewCategory adds to the view that ViewMode names, so the Channels view is shown first.
+        If ViewMode <> "Channels" Then ChannelsTab_Click(sender, e)
+        Dim AddNewCategoryWindow As New AddNewCategory
+        AddNewCategoryWindow.ShowDialog(Me)
+    End Sub
+    Private Sub Menu_File_Update_UpdateCurrentChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateCurrentChannel.Click, StandardToolbar_UpdateButton_UpdateCurrentChannel.Click, ChannelsContextMenu_UpdateCurrentChannel.Click
+        If CurrentChannelsListIndex <> -1 Then
+            Dim UpdateCurrentChannelWindow As New UpdateWindow
+            UpdateCurrentChannelWindow.varUpdateCurrentChannel = True
+            UpdateCurrentChannelWindow.ShowDialog(Me)
+        End If
+    End Sub
+    Private Sub Menu_File_WorkOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_WorkOffline.Click
+        ' CheckForChannelUpdates reads the setting, BrowserControl_BeforeNavigate2 the check.
+        Menu_File_WorkOffline.Checked = Not Menu_File_WorkOffline.Checked
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("WorkOffline", CType(Menu_File_WorkOffline.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+    End Sub
+    Private Sub Menu_File_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Exit.Click
+        Me.Close()
+    End Sub
+    Private Sub Menu_Edit_CopyChannelLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_CopyChannelLink.Click, ChannelsContextMenu_CopyChannelLink.Click
+        If CurrentChannelsListIndex <> -1 Then
+            Clipboard.SetText(DBFunctions.RetrieveData.ChannelListArray(CurrentChannelsListIndex + 1).Link)
+        End If
+    End Sub
+    Private Sub Menu_Edit_CopyNewsItemLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_CopyNewsItemLink.Click, ItemsContextMenu_CopyNewsItemLink.Click
+        If ItemsList.SelectedItems.Count > 0 Then
+            Clipboard.SetText(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).Link)
+        End If
+    End Sub
     ''' <summary>
     ''' The Add New Channel wizard, shown in the Channels view.
     ''' </summary>
-    Private Sub Menu_File_New_NewChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewChannel.Click
+    Private Sub Menu_File_New_NewChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewChannel.Click, StandardToolbar_NewButton_NewChannel.Click
         If ViewMode <> "Channels" Then ChannelsTab_Click(sender, e)
         Dim AddNewChannelWindow As New AddNewChannel
         AddNewChannelWindow.ShowDialog(Me)
@@ -604,38 +635,86 @@ Partial Public Class MainWindow
     ''' <summary>
     ''' AddNewCategory adds to the view that ViewMode names, so the StickyNews view is shown first.
     ''' </summary>
-    Private Sub Menu_File_New_NewStickyNewsCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewStickyNewsCategory.Click
+    Private Sub Menu_File_New_NewStickyNewsCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewStickyNewsCategory.Click, StandardToolbar_NewButton_NewStickyNewsCategory.Click
         If ViewMode <> "StickyNews" Then StickyNewsTab_Click(sender, e)
         Dim AddNewCategoryWindow As New AddNewCategory
         AddNewCategoryWindow.ShowDialog(Me)
     End Sub
-    Private Sub Menu_File_Update_UpdateAllChannels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateAllChannels.Click
+    Private Sub Menu_File_Update_UpdateAllChannels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateAllChannels.Click, StandardToolbar_UpdateButton_UpdateAllChannels.Click
         ' The window updates the channels that are due and leaves the marker file for UpdateTimer_Tick.
         Dim UpdateAllChannelsWindow As New UpdateWindow
         UpdateAllChannelsWindow.varUpdateCurrentChannel = False
         UpdateAllChannelsWindow.ShowDialog(Me)
     End Sub
     ''' <summary>
-    ''' Marks the selected channel as read. ChannelList_SelectedIndexChanged calls it with the Tag
-    ''' "DoNotAskForConfirmation" before it updates CurrentChannelsListIndex, so the channel is the
-    ''' list's selection.
+    ''' ChannelList_SelectedIndexChanged calls this with the Tag "DoNotAskForConfirmation" before it
+    ''' updates CurrentChannelsListIndex, so the channel is the list's selection.
     ''' </summary>
-    Private Sub Menu_Edit_MarkAsReadUnread_MarkChannelAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkChannelAsRead.Click
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkChannelAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkChannelAsRead.Click, ChannelsContextMenu_MarkChannelAsRead.Click
+        MarkChannelAsReadUnread(True, Menu_Edit_MarkAsReadUnread_MarkChannelAsRead)
+    End Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkChannelAsUnread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkChannelAsUnread.Click, ChannelsContextMenu_MarkChannelAsUnread.Click
+        MarkChannelAsReadUnread(False, Menu_Edit_MarkAsReadUnread_MarkChannelAsUnread)
+    End Sub
+    Private Sub MarkChannelAsReadUnread(ByVal MarkAsRead As Boolean, ByVal Item As CommandBarButtonItem)
         If ChannelList.SelectedIndices.Count = 0 Then Exit Sub
         Dim ChannelIndex As Integer = ChannelList.SelectedIndices(0)
-        If ConfirmMark(Menu_Edit_MarkAsReadUnread_MarkChannelAsRead, 1, "Are you sure you would like to mark this channel as read?") = False Then Exit Sub
+        If ConfirmMark(Item, 1, "Are you sure you would like to mark this channel as " & If(MarkAsRead, "read", "unread") & "?") = False Then Exit Sub
 
-        DBFunctions.ManageFeeds.MarkChannelAsReadUnread(DBFunctions.RetrieveData.ChannelListArray(ChannelIndex + 1).ChannelID, True, "ReaderApp.MainWindow.Menu_Edit_MarkAsReadUnread_MarkChannelAsRead")
+        DBFunctions.ManageFeeds.MarkChannelAsReadUnread(DBFunctions.RetrieveData.ChannelListArray(ChannelIndex + 1).ChannelID, MarkAsRead, "ReaderApp.MainWindow.MarkChannelAsReadUnread")
         InstanceReferences.UpdateGUIClass.UpdateUnreadItemsCounters(ChannelList)
-        If ViewMode = "Channels" And ChannelIndex = CurrentChannelsListIndex Then MarkItemsListRows(True)
+        If ViewMode = "Channels" And ChannelIndex = CurrentChannelsListIndex Then MarkItemsListRows(MarkAsRead)
     End Sub
-    Private Sub Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead.Click
-        If CurrentStickyNewsCategoryListIndex = -1 Then Exit Sub
-        If ConfirmMark(Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead, 0, "Are you sure you would like to mark this category as read?") = False Then Exit Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkCategoryAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkCategoryAsRead.Click
+        MarkCategoryAsReadUnread(True, Menu_Edit_MarkAsReadUnread_MarkCategoryAsRead)
+    End Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkCategoryAsUnread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkCategoryAsUnread.Click
+        MarkCategoryAsReadUnread(False, Menu_Edit_MarkAsReadUnread_MarkCategoryAsUnread)
+    End Sub
+    Private Sub MarkCategoryAsReadUnread(ByVal MarkAsRead As Boolean, ByVal Item As CommandBarButtonItem)
+        If ChannelCategoriesCombo.SelectedIndex = -1 Then Exit Sub
+        If ConfirmMark(Item, 0, "Are you sure you would like to mark this category as " & If(MarkAsRead, "read", "unread") & "?") = False Then Exit Sub
 
-        DBFunctions.ManageFeeds.MarkStickyNewsCategoryAsReadUnread(DBFunctions.RetrieveData.StickyNewsCategoryListArray(CurrentStickyNewsCategoryListIndex + 1).CategoryID, True, "ReaderApp.MainWindow.Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead")
+        DBFunctions.ManageFeeds.MarkCategoryAsReadUnread(DBFunctions.RetrieveData.CategoryListArray(ChannelCategoriesCombo.SelectedIndex + 1).CategoryID, MarkAsRead, "ReaderApp.MainWindow.MarkCategoryAsReadUnread")
+        InstanceReferences.UpdateGUIClass.UpdateUnreadItemsCounters(ChannelList)
+        If ViewMode = "Channels" And CurrentChannelsListIndex <> -1 Then MarkItemsListRows(MarkAsRead)
+    End Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead.Click, StickyNewsCategoriesContextMenu_MarkStickyNewsCategoryAsRead.Click
+        MarkStickyNewsCategoryAsReadUnread(True, Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsRead)
+    End Sub
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsUnread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsUnread.Click, StickyNewsCategoriesContextMenu_MarkStickyNewsCategoryAsUnread.Click
+        MarkStickyNewsCategoryAsReadUnread(False, Menu_Edit_MarkAsReadUnread_MarkStickyNewsCategoryAsUnread)
+    End Sub
+    Private Sub MarkStickyNewsCategoryAsReadUnread(ByVal MarkAsRead As Boolean, ByVal Item As CommandBarButtonItem)
+        If CurrentStickyNewsCategoryListIndex = -1 Then Exit Sub
+        If ConfirmMark(Item, 0, "Are you sure you would like to mark this category as " & If(MarkAsRead, "read", "unread") & "?") = False Then Exit Sub
+
+        DBFunctions.ManageFeeds.MarkStickyNewsCategoryAsReadUnread(DBFunctions.RetrieveData.StickyNewsCategoryListArray(CurrentStickyNewsCategoryListIndex + 1).CategoryID, MarkAsRead, "ReaderApp.MainWindow.MarkStickyNewsCategoryAsReadUnread")
         InstanceReferences.UpdateGUIClass.UpdateUnreadItemsCounters(StickyNewsCategoryList)
-        If ViewMode = "StickyNews" Then MarkItemsListRows(True)
+        If ViewMode = "StickyNews" Then MarkItemsListRows(MarkAsRead)
+    End Sub
+    ''' <summary>
+    ''' The mirror of Menu_Edit_MarkAsReadUnread_MarkNewsItemAsUnread_Click: only unread rows change.
+    ''' </summary>
+    Private Sub Menu_Edit_MarkAsReadUnread_MarkNewsItemAsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MarkAsReadUnread_MarkNewsItemAsRead.Click, ItemsContextMenu_MarkNewsItemsAsRead.Click
+        If ItemsList.SelectedItems.Count > 0 Then
+            If objPreferencesWindow.PW_lstGeneral_Confirmations.GetItemChecked(2) = True Then
+                If MsgBox("Are you sure you would like to mark the selected news item(s) as read?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then
+                    Exit Sub
+                End If
+            End If
+
+            For i As Integer = 0 To ItemsList.SelectedItems.Count - 1
+                If ItemsList.Items(ItemsList.SelectedItems(i).Index).ImageIndex = 0 Then
+                    DBFunctions.ManageFeeds.MarkItemAsReadUnread(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(i).Index + 1).ItemID, True, "ReaderApp.MainWindow.Menu_Edit_MarkAsReadUnread_MarkNewsItemAsRead")
+                    If ViewMode = "Channels" Then
+                        InstanceReferences.UpdateGUIClass.MarkItemAsReadUnreadInListview(ItemsList.SelectedItems(i).Index, CurrentChannelsListIndex, True, ChannelList, True)
+                    ElseIf ViewMode = "StickyNews" Then
+                        InstanceReferences.UpdateGUIClass.MarkItemAsReadUnreadInListview(ItemsList.SelectedItems(i).Index, CurrentStickyNewsCategoryListIndex, True, StickyNewsCategoryList, True)
+                    End If
+                End If
+            Next i
+        End If
     End Sub
     ''' <summary>
     ''' True when the action may go on: confirmation number Confirmation of the Preferences list is

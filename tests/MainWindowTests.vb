@@ -32,6 +32,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub WindowStartedByApplicationRunTakesClicks()
+        Window = New MainWindow
+        Dim NativeEnabled As Boolean = False
+        Dim Ticker As New Timer With {.Interval = 50}
+        AddHandler Ticker.Tick, Sub()
+                                    If Not Window.Enabled Then Exit Sub
+                                    Ticker.Stop()
+                                    ' A click reaches the window only when Mono's own record of it is enabled.
+                                    Dim Native As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
+                                    NativeEnabled = CBool(Native.GetProperty("Enabled").GetValue(Native.GetMethod("ObjectFromHandle").Invoke(Nothing, {Window.Handle})))
+                                    Window.Close()
+                                End Sub
+        Ticker.Start()
+
+        Application.Run(Window)
+
+        Ticker.Dispose()
+        Assert.True(NativeEnabled)
+    End Sub
+
+    <Fact>
     Public Sub BrowsesCategoryChannelAndItem()
         StartInChannel()
 

@@ -1681,7 +1681,6 @@ Partial Public Class MainWindow
         Me.Controls.Add(Me.CommandBarDockRight)
         Me.Controls.Add(Me.CommandBarDockTop)
         Me.Controls.Add(Me.CommandBarDockBottom)
-        Me.Enabled = False
         Me.MinimumSize = New System.Drawing.Size(664, 400)
         Me.Name = "MainWindow"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -29,9 +29,12 @@ Partial Public Class MainWindow
 
     ''' <summary>
     ''' The first run shows the Welcome wizard, an unregistered copy the trial information; then the
-    ''' saved choices are restored, the lists filled and the window enabled.
+    ''' saved choices are restored, the lists filled and the window enabled. The window is disabled
+    ''' here, not in the designer: under Mono a form that Application.Run shows keeps the native
+    ''' state it was created with, so one created disabled never takes a click.
     ''' </summary>
     Private Sub MainWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Enabled = False
         Me.Icon = New System.Drawing.Icon(Me.GetType, "AppIcon.ico")
 
         If Not IO.Directory.Exists(GetFolderPath(SpecialFolder.LocalApplicationData) & "\WelnoTro\") Then

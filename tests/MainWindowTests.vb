@@ -32,24 +32,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub WindowStartedByApplicationRunTakesClicks()
+    Public Sub WindowStartedAsByApplicationRunTakesClicks()
+        ' Application.Run gives the form its context before showing it; under Mono such a form keeps
+        ' the native state it was created with. Run itself is not called, as its end spoils the next tests.
+        Dim Context As Reflection.FieldInfo = GetType(Form).GetField("context", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Window = New MainWindow
-        Dim NativeEnabled As Boolean = False
-        Dim Ticker As New Timer With {.Interval = 50}
-        AddHandler Ticker.Tick, Sub()
-                                    If Not Window.Enabled Then Exit Sub
-                                    Ticker.Stop()
-                                    ' A click reaches the window only when Mono's own record of it is enabled.
-                                    Dim Native As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
-                                    NativeEnabled = CBool(Native.GetProperty("Enabled").GetValue(Native.GetMethod("ObjectFromHandle").Invoke(Nothing, {Window.Handle})))
-                                    Window.Close()
-                                End Sub
-        Ticker.Start()
+        Context.SetValue(Window, New ApplicationContext)
+        Window.Show()
+        Application.DoEvents()
+        Context.SetValue(Window, Nothing)
 
-        Application.Run(Window)
-
-        Ticker.Dispose()
-        Assert.True(NativeEnabled)
+        ' A click reaches the window only when Mono's own record of it is enabled.
+        Dim Native As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd")
+        Assert.True(CBool(Native.GetProperty("Enabled").GetValue(Native.GetMethod("ObjectFromHandle").Invoke(Nothing, {Window.Handle}))))
     End Sub
 
     <Fact>
@@ -244,6 +239,31 @@ Public Class MainWindowTests
                                            End Sub)
         Click(Window.Menu_Help_About)
         Assert.True(AboutShown)
+    End Sub
+
+    <Fact>
+    Public Sub ClosedDialogsAreDisposedAndLeaveNothingForTheFinalizer()
+        StartInChannel()
+        Dim Shown As New List(Of Form)
+        Dim CloseIt As Action(Of Form) = Sub(d)
+                                             Shown.Add(d)
+                                             d.Close()
+                                         End Sub
+        Answers.WhenShown(Of AddNewCategory)(CloseIt).WhenShown(Of RenameCategory)(CloseIt).WhenShown(Of MoveChannel)(CloseIt).WhenShown(Of AboutWindow)(CloseIt) _
+            .WhenShown(Of ChannelProperties)(CloseIt).WhenShown(Of RegisterWindow)(CloseIt).WhenShown(Of AddNewChannel)(CloseIt)
+
+        For Each Item As NETXP.Controls.Bars.CommandBarItem In {Window.Menu_File_New_NewCategory, Window.Menu_Edit_RenameCategory, Window.Menu_Edit_MoveChannel,
+                Window.Menu_View_ChannelProperties, Window.Menu_Help_Register, Window.Menu_File_New_NewChannel, Window.Menu_Help_About, Window.Menu_File_New_NewStickyNewsCategory}
+            Click(Item)
+        Next
+        Answers.Dispose()
+        Window.Close()
+
+        Assert.Equal(8, Shown.Count)
+        Assert.All(Shown, Sub(d) Assert.True(d.IsDisposed))
+        ' Under Mono a form or control left undisposed is disposed by its finalizer, and a throw there ends the run.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     <Fact>

@@ -276,6 +276,7 @@ Partial Public Class MainWindow
             ' No category is passed to the dialog; the guard above only ensures one is selected.
             Dim RenameCategoryWindow As New RenameCategory
             RenameCategoryWindow.ShowDialog()
+            RenameCategoryWindow.Dispose()
         End If
     End Sub
     Private Sub Menu_Edit_RenameStickyNewsCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_RenameStickyNewsCategory.Click, StickyNewsCategoriesContextMenu_RenameStickyNewsCategory.Click
@@ -283,6 +284,7 @@ Partial Public Class MainWindow
         If CurrentStickyNewsCategoryListIndex <> -1 Then
             Dim RenameCategoryWindow As New RenameCategory
             RenameCategoryWindow.ShowDialog()
+            RenameCategoryWindow.Dispose()
         End If
     End Sub
     Private Sub Menu_Edit_MoveChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_MoveChannel.Click, ChannelsContextMenu_MoveChannel.Click
@@ -294,6 +296,7 @@ Partial Public Class MainWindow
             Dim MoveChannelWindow As New MoveChannel
             ' Show MoveChannel dialog
             MoveChannelWindow.ShowDialog()
+            MoveChannelWindow.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -534,6 +537,7 @@ Partial Public Class MainWindow
         If CurrentChannelsListIndex <> -1 Then
             Dim ChannelPropertiesWindow As New ChannelProperties
             ChannelPropertiesWindow.ShowDialog(Me)
+            ChannelPropertiesWindow.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -592,18 +596,21 @@ Partial Public Class MainWindow
         ' Show register window
         Dim RegisterDialog As New RegisterWindow
         RegisterDialog.ShowDialog(Me)
+        RegisterDialog.Dispose()
     End Sub
     Private Sub Menu_File_New_NewCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_New_NewCategory.Click, StandardToolbar_NewButton_NewCategory.Click
         ' AddNewCategory adds to the view that ViewMode names, so the Channels view is shown first.
         If ViewMode <> "Channels" Then ChannelsTab_Click(sender, e)
         Dim AddNewCategoryWindow As New AddNewCategory
         AddNewCategoryWindow.ShowDialog(Me)
+        AddNewCategoryWindow.Dispose()
     End Sub
     Private Sub Menu_File_Update_UpdateCurrentChannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateCurrentChannel.Click, StandardToolbar_UpdateButton_UpdateCurrentChannel.Click, ChannelsContextMenu_UpdateCurrentChannel.Click
         If CurrentChannelsListIndex <> -1 Then
             Dim UpdateCurrentChannelWindow As New UpdateWindow
             UpdateCurrentChannelWindow.varUpdateCurrentChannel = True
             UpdateCurrentChannelWindow.ShowDialog(Me)
+            UpdateCurrentChannelWindow.Dispose()
         End If
     End Sub
     Private Sub Menu_File_WorkOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_WorkOffline.Click
@@ -631,6 +638,7 @@ Partial Public Class MainWindow
         If ViewMode <> "Channels" Then ChannelsTab_Click(sender, e)
         Dim AddNewChannelWindow As New AddNewChannel
         AddNewChannelWindow.ShowDialog(Me)
+        AddNewChannelWindow.Dispose()
     End Sub
     ''' <summary>
     ''' AddNewCategory adds to the view that ViewMode names, so the StickyNews view is shown first.
@@ -639,12 +647,14 @@ Partial Public Class MainWindow
         If ViewMode <> "StickyNews" Then StickyNewsTab_Click(sender, e)
         Dim AddNewCategoryWindow As New AddNewCategory
         AddNewCategoryWindow.ShowDialog(Me)
+        AddNewCategoryWindow.Dispose()
     End Sub
     Private Sub Menu_File_Update_UpdateAllChannels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Update_UpdateAllChannels.Click, StandardToolbar_UpdateButton_UpdateAllChannels.Click
         ' The window updates the channels that are due and leaves the marker file for UpdateTimer_Tick.
         Dim UpdateAllChannelsWindow As New UpdateWindow
         UpdateAllChannelsWindow.varUpdateCurrentChannel = False
         UpdateAllChannelsWindow.ShowDialog(Me)
+        UpdateAllChannelsWindow.Dispose()
     End Sub
     ''' <summary>
     ''' ChannelList_SelectedIndexChanged calls this with the Tag "DoNotAskForConfirmation" before it
@@ -741,6 +751,7 @@ Partial Public Class MainWindow
         ' Show about window
         Dim AboutDialog As New AboutWindow
         AboutDialog.ShowDialog(Me)
+        AboutDialog.Dispose()
     End Sub
 #End Region
 

@@ -40,6 +40,7 @@ Partial Public Class MainWindow
         If Not IO.Directory.Exists(GetFolderPath(SpecialFolder.LocalApplicationData) & "\WelnoTro\") Then
             Dim WelcomeWizard As New Welcome
             WelcomeWizard.ShowDialog()
+            WelcomeWizard.Dispose()
         End If
 
         If Register.DecryptLicenseKey(SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseKey", "", "Software\WelnoTro\Settings", False)) <> SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseName", "", "Software\WelnoTro\Settings", False) Then
@@ -47,6 +48,7 @@ Partial Public Class MainWindow
             Dim TrialWindow As New TrialInformation
             TrialWindow.OI_lblDaysLeft.Text = Replace(TrialWindow.OI_lblDaysLeft.Text, "??", CStr(Math.Max(0, 21 - DateDiff(DateInterval.Day, New IO.FileInfo(Application.ExecutablePath).CreationTime, Now))))
             TrialWindow.ShowDialog()
+            TrialWindow.Dispose()
         End If
 
         RestoreChecked("ShowLeftPanel", Menu_View_ShowLeftPanel)

@@ -22,6 +22,7 @@ Public Class TrialInformation
     Private Sub OI_cmdRegister_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OI_cmdRegister.Click
         Dim MainRegWin As New RegisterWindow
         MainRegWin.ShowDialog(Me)
+        MainRegWin.Dispose()
     End Sub
 
     Private Sub OI_lblOrderInformationLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles OI_lblOrderInformationLink.LinkClicked

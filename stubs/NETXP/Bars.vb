@@ -178,6 +178,9 @@ Namespace Controls.Bars
 
         Public Sub New()
             MyBase.New(New ToolStripComboBox)
+            ' Mono's ToolStripControlHost disposes its control even from its finalizer, which then
+            ' throws and ends the process; the host is disposed with its bar instead.
+            GC.SuppressFinalize(ToolItem)
             AddHandler Combo.SelectionChangeCommitted, Sub(sender, e) RaiseEvent Click(Me, e)
             AddHandler Combo.KeyDown, Sub(sender, e)
                                           If e.KeyCode = Keys.Enter Then RaiseEvent Click(Me, e)

@@ -83,6 +83,29 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ContentCaptionNamesTheView()
+        Start()
+        Assert.Equal("Channels", Window.ContentBlock.Text)
+        Click(Window.StickyNewsTab)
+        Assert.Equal("StickyNews", Window.ContentBlock.Text)
+        Click(Window.SearchTab)
+        Assert.Equal("Search", Window.ContentBlock.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ListAndPageFillTheirPanesAsTheWindowResizes()
+        Start()
+        Window.Size = New Drawing.Size(1200, 800)
+        Application.DoEvents()
+
+        Assert.InRange(Window.ItemsPane.Height, Window.RightPane.Height \ 2 - 1, Window.RightPane.Height \ 2 + 1)
+        Assert.Equal({Window.ItemsPane.Width - 5, Window.ItemsPane.Height - 8}, {Window.ItemsList.Right, Window.ItemsList.Bottom})
+        Assert.Equal(Window.ItemsPane.Width - 5, Window.ItemsHeader.Right)
+        Assert.Equal({Window.BrowserPane.Width - 5, Window.BrowserPane.Height - 9}, {Window.BrowserControl.Right, Window.BrowserControl.Bottom})
+        Assert.Equal(Window.BrowserPane.Width - 5, Window.BrowserHeader.Right)
+    End Sub
+
+    <Fact>
     Public Sub AddsStickyNewsCategoryCopiesAndListsIt()
         StartInChannel()
         Answers.WhenShown(Of AddNewCategory)(Sub(d)

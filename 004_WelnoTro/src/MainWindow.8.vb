@@ -326,6 +326,7 @@ Partial Public Class MainWindow
     Private Sub HorizontalSplitter_SplitterMoved(ByVal sender As Object, ByVal e As SplitterEventArgs) Handles HorizontalSplitter.SplitterMoved
         'Store percentage of height of ItemsPane/RightPane for later use
         ItemsPanePercentageUsed = CLng(ItemsPane.Height / RightPane.Height * 100)
+        MainWindow_Resize(sender, e)
     End Sub
 
     Private Sub Browser_BackButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Browser_BackButton.Click

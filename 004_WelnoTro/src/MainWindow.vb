@@ -115,12 +115,17 @@ Partial Public Class MainWindow
     End Sub
 
     ''' <summary>
-    ''' Keeps the items pane at ItemsPanePercentageUsed of the right pane, and the lists' second
-    ''' column filling their width.
+    ''' Keeps the items pane at ItemsPanePercentageUsed of the right pane, the items list, the page
+    ''' and their headers filling their panes to the designer's margins (5 right, 8 and 9 below), and
+    ''' the lists' second column filling their width.
     ''' </summary>
     Private Sub MainWindow_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If ItemsPane Is Nothing Then Exit Sub
         ItemsPane.Height = CInt(RightPane.Height * ItemsPanePercentageUsed / 100)
+        ItemsHeader.Width = ItemsPane.Width - ItemsHeader.Left - 5
+        ItemsList.Size = New Size(ItemsPane.Width - ItemsList.Left - 5, ItemsPane.Height - ItemsList.Top - 8)
+        BrowserHeader.Width = BrowserPane.Width - BrowserHeader.Left - 5
+        BrowserControl.Size = New Size(BrowserPane.Width - BrowserControl.Left - 5, BrowserPane.Height - BrowserControl.Top - 9)
         VerticalSplitter_SplitterMoved(sender, Nothing)
     End Sub
 

@@ -140,7 +140,7 @@ Partial Class TrialInformation
         Me.OI_lblDaysLeft.ForeColor = System.Drawing.SystemColors.ControlText
         Me.OI_lblDaysLeft.Location = New System.Drawing.Point(8, 24)
         Me.OI_lblDaysLeft.Name = "OI_lblDaysLeft"
-        Me.OI_lblDaysLeft.Size = New System.Drawing.Size(368, 16)
+        Me.OI_lblDaysLeft.Size = New System.Drawing.Size(368, 20)
         Me.OI_lblDaysLeft.TabIndex = 1
         Me.OI_lblDaysLeft.Text = "You have ?? day(s) left in your trial-period..."
         '
@@ -171,6 +171,7 @@ Partial Class TrialInformation
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(408, 268)
+        Me.Text = "WelnoTro - Trial Information"
         Me.ControlBox = False
         Me.Controls.Add(Me.OI_lblOrderInformationLink)
         Me.Controls.Add(Me.GroupBox1)
@@ -184,7 +185,6 @@ Partial Class TrialInformation
         Me.MinimizeBox = False
         Me.Name = "TrialInformation"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "WelnoTro - Trial Information"
         Me.OI_pnlWizardBackground.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
         Me.ResumeLayout(False)

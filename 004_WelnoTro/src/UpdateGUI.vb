@@ -39,6 +39,7 @@ Public Class UpdateGUI
             .StandardToolbar_ViewMode_Channels.Checked = (ViewMode = "Channels")
             .StandardToolbar_ViewMode_StickyNews.Checked = (ViewMode = "StickyNews")
             .StandardToolbar_ViewMode_Search.Checked = (ViewMode = "Search")
+            .ContentBlock.Text = ViewMode
 
             ' QuickLinkLabel1_LinkClicked and QuickLinkLabel2_LinkClicked act on these texts.
             If ViewMode = "Channels" Then

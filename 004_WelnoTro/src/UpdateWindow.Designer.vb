@@ -45,6 +45,7 @@ Partial Class UpdateWindow
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(242, 31)
+        Me.Text = "Update in Progress"
         Me.ControlBox = False
         Me.Controls.Add(Me.UW_lblUpdating)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -53,7 +54,6 @@ Partial Class UpdateWindow
         Me.Name = "UpdateWindow"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Update in Progress"
         Me.ResumeLayout(False)
 
     End Sub

@@ -261,7 +261,6 @@ Namespace Controls.Bars
             End Get
             Set(ByVal Value As CommandBarStyle)
                 varStyle = Value
-                If Value = CommandBarStyle.Menu Then RenderMode = ToolStripRenderMode.System
             End Set
         End Property
 

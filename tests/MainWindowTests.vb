@@ -177,27 +177,32 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub AddNewChannelWizardTakesAFeedAddress()
+    Public Sub AddNewChannelWizardTakesAFeedAddressAndKeepsApostrophes()
         AddNewsChannel()
-        Server.Pages("/other.xml") = RssFeed("Other Feed", RssItem("Story", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        Server.Pages("/other.xml") = RssFeed("Tom&apos;s Shed", RssItem("Don't oil the saw", "Mon, 02 Nov 2026 10:00:00 GMT"))
         Start()
         Window.ChannelCategoriesCombo.SelectedIndex = 1
+        Dim TitleShown As String = ""
         Answers.WhenShown(Of AddNewChannel)(
             Sub(Wizard)
                 Wizard.ANC_optEnterURL.Checked = True
                 Wizard.ANC_cmdNextButton.PerformClick()
                 Wizard.ANC_txtEnterFeedURL.Text = Server.Url("/other.xml")
                 Wizard.ANC_cmdNextButton.PerformClick()
-                Assert.Equal("Other Feed", Wizard.ANC_txtEnterFeedTitle.Text)
+                TitleShown = Wizard.ANC_txtEnterFeedTitle.Text
                 Wizard.ANC_cmdNextButton.PerformClick()
                 Wizard.ANC_cmdNextButton.PerformClick()
             End Sub)
 
         Click(Window.Menu_File_New_NewChannel)
 
+        Assert.Equal("Tom's Shed", TitleShown)
         Assert.Equal("Sports", Window.ChannelCategoriesCombo.Text)
-        Assert.Equal("Other Feed (1)", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.Equal("Tom's Shed (1)", Window.ChannelList.Items(0).SubItems(1).Text)
         Assert.True(Window.ChannelList.Items(0).Selected)
+        Assert.Equal("Tom's Shed", Window.DBFunctions.RetrieveData.ChannelListArray(1).Title)
+        Assert.Equal({"Don't oil the saw"}, Titles())
+        Assert.Equal("Don't oil the saw", Window.DBFunctions.RetrieveData.ItemsListArray(1).Title)
     End Sub
 
     <Fact>
@@ -287,6 +292,37 @@ Public Class MainWindowTests
         ' Under Mono a form or control left undisposed is disposed by its finalizer, and a throw there ends the run.
         GC.Collect()
         GC.WaitForPendingFinalizers()
+    End Sub
+
+    <Fact>
+    Public Sub ChannelPropertiesKeepsEditingTheChannelItRenamed()
+        Server.Pages("/kitchen.xml") = RssFeed("Kitchen Log", RssItem("Soup", "Mon, 02 Nov 2026 10:00:00 GMT"))
+        AddNewsChannel()
+        With New DB.Functions().ManageFeeds
+            .AddNewChannel(Server.Url("/kitchen.xml"), "Kitchen Log", 1, False, "Test")
+            .AddNewChannel(Server.Url("/kitchen.xml"), "Kitchen Log", 1, True, "Test")
+        End With
+        Start()
+        Window.ChannelCategoriesCombo.SelectedIndex = 0
+        Window.ChannelList.Items(0).Selected = True
+        Assert.Equal("Daily (3)", Window.ChannelList.SelectedItems(0).SubItems(1).Text)
+        Answers.WhenShown(Of ChannelProperties)(Sub(d)
+                                                     d.CP_txtChannelTitle.Text = "Pond Notes"
+                                                     d.CP_cmdApplySettings.PerformClick()
+                                                     d.CP_Numeric_MaxItems.Value = 50
+                                                     d.CP_cmdApplySettings.PerformClick()
+                                                     d.CP_cmdClose.PerformClick()
+                                                 End Sub)
+
+        Click(Window.Menu_View_ChannelProperties)
+
+        Assert.Equal({"Kitchen Log (1)", "Pond Notes (3)"}, Window.ChannelList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+        Assert.True(Window.ChannelList.Items(1).Selected)
+        Assert.Empty(Answers.Messages)
+        With Window.DBFunctions.RetrieveData
+            .RetrieveChannelList(1, "Test")
+            Assert.Equal({"Kitchen Log " & Server.Url("/kitchen.xml"), "Pond Notes " & Server.Url("/feed.xml")}, .ChannelListArray.Skip(1).Select(Function(c) c.Title & " " & c.ChannelURL))
+        End With
     End Sub
 
     <Fact>

@@ -91,8 +91,8 @@ Public Class RSSTests
     End Sub
 
     <Fact>
-    Public Sub EscapeCharactersDoublesEveryApostropheForm()
-        Assert.Equal("it''s ''a'' ''b'' ''c'' ''d'' ""q""", RSSFunctions.Parser.EscapeCharacters("it's &#39;a&#39; &#039;b&#039; &apos;c&apos; &amp;#39;d&amp;#39; &quot;q&quot;"))
+    Public Sub EscapeCharactersGivesAPlainApostropheForEveryForm()
+        Assert.Equal("it's 'a' 'b' 'c' 'd' ""q""", RSSFunctions.Parser.EscapeCharacters("it's &#39;a&#39; &#039;b&#039; &apos;c&apos; &amp;#39;d&amp;#39; &quot;q&quot;"))
     End Sub
 
     <Fact>

@@ -548,14 +548,12 @@ Public Class Parser
 
     Public Function EscapeCharacters(ByVal XMLReaderValue As String) As String
 
-        ' Raw apostrophes are doubled first. If the entity forms were replaced first, the ''
-        ' they produce would be doubled again into ''''. Every apostrophe form ends as '', and
-        ' &quot; becomes a plain double quote.
-        XMLReaderValue = Replace(XMLReaderValue, "'", "''")
-        XMLReaderValue = Replace(XMLReaderValue, "&amp;#39;", "''")
-        XMLReaderValue = Replace(XMLReaderValue, "&#39;", "''")
-        XMLReaderValue = Replace(XMLReaderValue, "&#039;", "''")
-        XMLReaderValue = Replace(XMLReaderValue, "&apos;", "''")
+        ' Every apostrophe form ends as a plain apostrophe, and &quot; becomes a plain double
+        ' quote. The values are shown as they are; doubling apostrophes for SQL is DB's work.
+        XMLReaderValue = Replace(XMLReaderValue, "&amp;#39;", "'")
+        XMLReaderValue = Replace(XMLReaderValue, "&#39;", "'")
+        XMLReaderValue = Replace(XMLReaderValue, "&#039;", "'")
+        XMLReaderValue = Replace(XMLReaderValue, "&apos;", "'")
         XMLReaderValue = Replace(XMLReaderValue, "&quot;", """")
 
         Return XMLReaderValue

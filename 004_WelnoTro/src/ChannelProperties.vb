@@ -61,12 +61,15 @@ Public Class ChannelProperties
             , MsgBoxStyle.Critical)
         Else
             'No error occurred. Refresh the channel list.
+            Dim EditedChannelID As Integer = InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(InstanceReferences.MainWindowClass.CurrentChannelsListIndex + 1).ChannelID
             InstanceReferences.ImportDataClass.PlaceChannelListIntoListview(InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.CategoryListArray(InstanceReferences.MainWindowClass.ChannelCategoriesCombo.SelectedIndex + 1).CategoryID, InstanceReferences.MainWindowClass.ChannelList)
             'If there is a selected item, select the listview item
             If InstanceReferences.MainWindowClass.CurrentChannelsListIndex <> -1 Then
-                ' The list view has just been rebuilt, so the selection is set again by the saved
-                ' index. An index of -1 means nothing was selected.
-                InstanceReferences.MainWindowClass.ChannelList.Items(InstanceReferences.MainWindowClass.CurrentChannelsListIndex).Selected = True
+                ' The list view has just been rebuilt in title order, so the edited channel is
+                ' selected again by its ChannelID, wherever its new title put it.
+                For i As Integer = 0 To InstanceReferences.MainWindowClass.ChannelList.Items.Count - 1
+                    If InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i + 1).ChannelID = EditedChannelID Then InstanceReferences.MainWindowClass.ChannelList.Items(i).Selected = True
+                Next
             End If
             'Disable the apply button until changes are made
             CP_cmdApplySettings.Enabled = False

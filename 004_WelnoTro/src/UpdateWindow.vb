@@ -32,36 +32,40 @@ Public Class UpdateWindow
 
     End Sub
 
+    ''' <summary>
+    ''' These two run on their own thread, so their message boxes and the closing are handed to the
+    ''' window's thread with Invoke, as every control wants.
+    ''' </summary>
     Public Sub UpdateCurrentChannel()
         ' The channel array is offset by one from the list index: list row 0 reads array entry 1.
         InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannel(InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(InstanceReferences.MainWindowClass.CurrentChannelsListIndex + 1).ChannelID, True, "", "ReaderApp.UpdateWindow.UpdateCurrentChannel")
         If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannelError = True Then
-            MsgBox("WelnoTro was unable to update the current channel.", MsgBoxStyle.Critical)
+            Me.Invoke(New MethodInvoker(Sub() MsgBox("WelnoTro was unable to update the current channel.", MsgBoxStyle.Critical)))
         Else
-            MsgBox("The current channel has been updated successfully!", MsgBoxStyle.Information)
+            Me.Invoke(New MethodInvoker(Sub() MsgBox("The current channel has been updated successfully!", MsgBoxStyle.Information)))
             Dim objWriter As System.IO.StreamWriter
             ' The empty file's existence is the record; the WelnoTro folder must already
             ' exist or CreateText throws.
             objWriter = System.IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\up-2-date.twn")
             objWriter.Close()
         End If
-        Me.Close()
+        Me.Invoke(New MethodInvoker(AddressOf Close))
     End Sub
     Public Sub UpdateAllChannels()
 
         InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.CheckForChannelUpdates("ReaderApp.UpdateWindow.UpdateAllChannels")
 
         If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.CheckForChannelUpdatesError = True Then
-            MsgBox("WelnoTro was unable to update one or more channels.", MsgBoxStyle.Critical)
+            Me.Invoke(New MethodInvoker(Sub() MsgBox("WelnoTro was unable to update one or more channels.", MsgBoxStyle.Critical)))
         Else
-            MsgBox("All channels have been updated succesfully!", MsgBoxStyle.Information)
+            Me.Invoke(New MethodInvoker(Sub() MsgBox("All channels have been updated succesfully!", MsgBoxStyle.Information)))
         End If
 
         Dim objWriter As System.IO.StreamWriter
         objWriter = System.IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\up-2-date.twn")
         objWriter.Close()
 
-        Me.Close()
+        Me.Invoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer.Tick

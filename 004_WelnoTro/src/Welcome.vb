@@ -250,16 +250,20 @@ skip:
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs on objThread, so what it changes on the wizard is handed to the wizard's thread with
+    ''' Invoke, as every control wants.
+    ''' </summary>
     Public Sub AddCategoriesAndChannels()
         Dim intCategoryLoop As Integer, intChannelLoop As Integer, intPreviousCategoryIndex As Integer = -1
 
         Dim DBFunctions As DB.Functions = New DB.Functions
-        WW_ProgressBar.Maximum = 41
+        Me.Invoke(New MethodInvoker(Sub() WW_ProgressBar.Maximum = 41))
         For intCategoryLoop = 0 To WW_cmbCategories.Items.Count - 1
             ' Setting SelectedIndex raises SelectedIndexChanged, which loads CurrentCategory
             ' and sets the combo Text used as the category name. The inner loop depends on
             ' this.
-            WW_cmbCategories.SelectedIndex = intCategoryLoop
+            Me.Invoke(New MethodInvoker(Sub() WW_cmbCategories.SelectedIndex = intCategoryLoop))
             For intChannelLoop = 1 To UBound(CurrentCategory)
                 If CurrentCategory(intChannelLoop).Checked Then
                     ' A category is added once, and only when it has at least one ticked
@@ -272,14 +276,14 @@ skip:
                         DBFunctions.RetrieveData.RetrieveCategoryList("ReaderApp.Welcome.BuildCategoryList")
                         intPreviousCategoryIndex = intCategoryLoop
                     End If
-                    WW_lblCurrentChannel.Text = "Current Channel: " & CurrentCategory(intChannelLoop).Title
+                    Me.Invoke(New MethodInvoker(Sub() WW_lblCurrentChannel.Text = "Current Channel: " & CurrentCategory(intChannelLoop).Title))
                     DBFunctions.ManageFeeds.AddNewChannel(CurrentCategory(intChannelLoop).Link, "", 0, False, "ReaderApp.Welcome.AddChannels.Sub1")
                     ' The call with title and category runs only when the AddNewChannelError
                     ' flag of this DBFunctions is not set.
                     If Not (DBFunctions.ManageFeeds.AddNewChannelError) Then DBFunctions.ManageFeeds.AddNewChannel(CurrentCategory(intChannelLoop).Link, CurrentCategory(intChannelLoop).Title, DBFunctions.RetrieveData.CategoryListArray(UBound(DBFunctions.RetrieveData.CategoryListArray)).CategoryID, True, "ReaderApp.Welcome.AddChannels.Sub2")
                 End If
                 ' This advances once for every channel visited, ticked or not.
-                WW_ProgressBar.Value = (WW_ProgressBar.Value + 1)
+                Me.Invoke(New MethodInvoker(Sub() WW_ProgressBar.Value = (WW_ProgressBar.Value + 1)))
                 ' Cancel is checked after each channel, so a channel already being added is
                 ' finished first. Both loops then exit.
                 If stopThread Then Exit For
@@ -288,12 +292,14 @@ skip:
         Next intCategoryLoop
         ' This runs whether the loops ended or were cancelled. Enabling Next, which reads
         ' Finish at this step, is what lets the form close.
-        WW_ProgressBar.Value = WW_ProgressBar.Maximum
-        WW_lblCurrentChannel.Visible = False
-        WW_cmdCancel.Enabled = False
-        WW_cmdNext.Enabled = True
-        WW_cmdNext.Focus()
-        MsgBox("Your selected channels have been imported successfully!", MsgBoxStyle.Information)
+        Me.Invoke(New MethodInvoker(Sub()
+                                        WW_ProgressBar.Value = WW_ProgressBar.Maximum
+                                        WW_lblCurrentChannel.Visible = False
+                                        WW_cmdCancel.Enabled = False
+                                        WW_cmdNext.Enabled = True
+                                        WW_cmdNext.Focus()
+                                        MsgBox("Your selected channels have been imported successfully!", MsgBoxStyle.Information)
+                                    End Sub))
     End Sub
 
 End Class

@@ -4,8 +4,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build WelnoTro.slnx
-export HOME=$(mktemp -d) MONO_IOMAP=all
 cd tests/bin/Debug/net48
+export HOME=$(mktemp -d) MONO_IOMAP=all FONTCONFIG_FILE=$PWD/fonts.conf
 timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noappdomain | tee "$HOME/xunit.txt"
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$HOME/xunit.txt" |
   awk '{ print $1 - $2 - $3 - $4 " passed, " $2 + $3 " failed, " $4 " skipped" }'

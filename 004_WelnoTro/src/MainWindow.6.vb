@@ -1058,7 +1058,7 @@ Partial Public Class MainWindow
         Me.QuickLinkLabel2.LinkColor = System.Drawing.Color.Navy
         Me.QuickLinkLabel2.Location = New System.Drawing.Point(8, 64)
         Me.QuickLinkLabel2.Name = "QuickLinkLabel2"
-        Me.QuickLinkLabel2.Size = New System.Drawing.Size(176, 20)
+        Me.QuickLinkLabel2.Size = New System.Drawing.Size(176, 16)
         Me.QuickLinkLabel2.TabIndex = 1
         Me.QuickLinkLabel2.TabStop = True
         Me.QuickLinkLabel2.Text = "» Quick Task #2"
@@ -1070,7 +1070,7 @@ Partial Public Class MainWindow
         Me.QuickLinkLabel1.LinkColor = System.Drawing.Color.Navy
         Me.QuickLinkLabel1.Location = New System.Drawing.Point(8, 40)
         Me.QuickLinkLabel1.Name = "QuickLinkLabel1"
-        Me.QuickLinkLabel1.Size = New System.Drawing.Size(176, 20)
+        Me.QuickLinkLabel1.Size = New System.Drawing.Size(176, 16)
         Me.QuickLinkLabel1.TabIndex = 0
         Me.QuickLinkLabel1.TabStop = True
         Me.QuickLinkLabel1.Text = "» Quick Task #1"

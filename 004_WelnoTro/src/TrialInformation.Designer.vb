@@ -140,7 +140,7 @@ Partial Class TrialInformation
         Me.OI_lblDaysLeft.ForeColor = System.Drawing.SystemColors.ControlText
         Me.OI_lblDaysLeft.Location = New System.Drawing.Point(8, 24)
         Me.OI_lblDaysLeft.Name = "OI_lblDaysLeft"
-        Me.OI_lblDaysLeft.Size = New System.Drawing.Size(368, 20)
+        Me.OI_lblDaysLeft.Size = New System.Drawing.Size(368, 16)
         Me.OI_lblDaysLeft.TabIndex = 1
         Me.OI_lblDaysLeft.Text = "You have ?? day(s) left in your trial-period..."
         '

@@ -284,10 +284,22 @@ Namespace Controls.Bars
         End Sub
     End Class
 
-    ''' <summary>The container along one side of the form that holds the bars.</summary>
+    ''' <summary>
+    ''' The container along one side of the form that holds the bars. Mono gives a docked panel at
+    ''' least a pixel, so a dock is hidden until a bar is added to it, and an empty one takes no room.
+    ''' </summary>
     Public Class CommandBarDock
         Inherits Panel
         Public Property Manager As CommandBarManager
+
+        Public Sub New()
+            Visible = False
+        End Sub
+
+        Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            Visible = True
+        End Sub
     End Class
 
     ''' <summary>Docks its four CommandBarDocks to the sides of the form.</summary>

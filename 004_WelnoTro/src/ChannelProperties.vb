@@ -52,8 +52,9 @@ Public Class ChannelProperties
     ''' cannot overflow here.
     ''' </summary>
     Private Sub CP_cmdApplySettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CP_cmdApplySettings.Click
+        Dim EditedChannelID As Integer = InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(InstanceReferences.MainWindowClass.CurrentChannelsListIndex + 1).ChannelID
         'Call the function to update the channel properties
-        InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannelProperties(CP_txtChannelTitle.Text, CP_txtChannelURL.Text, Convert.ToInt32(CP_Numeric_UpdateFrequency.Value), Convert.ToInt32(CP_Numeric_MaxItems.Value), InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(InstanceReferences.MainWindowClass.CurrentChannelsListIndex + 1).ChannelID, "ReaderApp.MainWindow.ChannelProperties.cmdApplySettings")
+        InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannelProperties(CP_txtChannelTitle.Text, CP_txtChannelURL.Text, Convert.ToInt32(CP_Numeric_UpdateFrequency.Value), Convert.ToInt32(CP_Numeric_MaxItems.Value), EditedChannelID, "ReaderApp.MainWindow.ChannelProperties.cmdApplySettings")
         'Verify whether an error occured while updating the channel properties
         If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannelPropertiesError = True Then
             'There was an error. Show the user a message letting them know the action failed.
@@ -61,7 +62,6 @@ Public Class ChannelProperties
             , MsgBoxStyle.Critical)
         Else
             'No error occurred. Refresh the channel list.
-            Dim EditedChannelID As Integer = InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(InstanceReferences.MainWindowClass.CurrentChannelsListIndex + 1).ChannelID
             InstanceReferences.ImportDataClass.PlaceChannelListIntoListview(InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.CategoryListArray(InstanceReferences.MainWindowClass.ChannelCategoriesCombo.SelectedIndex + 1).CategoryID, InstanceReferences.MainWindowClass.ChannelList)
             'If there is a selected item, select the listview item
             If InstanceReferences.MainWindowClass.CurrentChannelsListIndex <> -1 Then

@@ -123,6 +123,42 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub MenuShortcutsRunTheShownItemFromTheWindow()
+        StartInChannel()
+
+        Press(Keys.F11)
+        Assert.False(Window.LeftPane.Visible)
+        Assert.Equal("False", Window.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("ShowLeftPanel", True))
+        Press(Keys.F11)
+        Assert.True(Window.LeftPane.Visible)
+
+        ' Ctrl+Shift+R also belongs to the hidden Mark StickyNews Category As Read.
+        Press(Keys.Control Or Keys.Shift Or Keys.R)
+        Assert.Equal("Daily", Window.ChannelList.Items(0).SubItems(1).Text)
+        Assert.Equal(0, UnreadInDatabase())
+    End Sub
+
+    <Fact>
+    Public Sub ToolbarButtonRunsItsCommandAndItsArrowOpensTheDropDown()
+        StartInChannel()
+        Dim NewButton As ToolStripMenuItem = CType(Window.StandardToolbar_NewButton.ToolItem, ToolStripMenuItem)
+        Dim DroppedWithWizard As Boolean? = Nothing
+        Answers.WhenShown(Of AddNewChannel)(Sub(d)
+                                                 DroppedWithWizard = NewButton.DropDown.Visible
+                                                 d.Close()
+                                             End Sub)
+
+        ClickAt(Window.StandardToolbar, New Drawing.Point(NewButton.Bounds.Left + 4, NewButton.Bounds.Top + 8))
+        Assert.Equal(False, DroppedWithWizard)
+
+        DroppedWithWizard = Nothing
+        ClickAt(Window.StandardToolbar, New Drawing.Point(NewButton.Bounds.Right - 3, NewButton.Bounds.Top + 8))
+        Assert.True(NewButton.DropDown.Visible)
+        Assert.Null(DroppedWithWizard)
+        NewButton.HideDropDown()
+    End Sub
+
+    <Fact>
     Public Sub CommandsWithNothingSelectedChangeNothing()
         AddNewsChannel()
         Start()
@@ -136,6 +172,21 @@ Public Class MenuTests
         Assert.Equal(3, UnreadInDatabase())
         Assert.Empty(Answers.Messages)
         Assert.Equal(1, Application.OpenForms.Count)
+    End Sub
+
+    ''' <summary>A key as the message loop hands it on from the focused items list.</summary>
+    Private Sub Press(ByVal Key As Keys)
+        Dim Message As Message = Message.Create(Window.ItemsList.Handle, &H100, CType(Key And Keys.KeyCode, IntPtr), IntPtr.Zero)
+        GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window.ItemsList, {Message, Key})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A left click at a point of a bar, as the bar receives it from the mouse.</summary>
+    Private Shared Sub ClickAt(ByVal Bar As ToolStrip, ByVal At As Drawing.Point)
+        For Each Handler As String In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New MouseEventArgs(If(Handler = "OnMouseMove", MouseButtons.None, MouseButtons.Left), 1, At.X, At.Y, 0)})
+        Next
+        Application.DoEvents()
     End Sub
 
 End Class

@@ -119,7 +119,7 @@ Namespace Controls.Bars
         Private varShowText As Boolean = True
 
         Public Sub New()
-            MyBase.New(New ToolStripMenuItem)
+            MyBase.New(New ButtonMenuItem)
             Items = New CommandBarItemCollection(MenuItem.DropDownItems)
             AddHandler MenuItem.Click, Sub(sender, e) RaiseEvent Click(Me, e)
             AddHandler MenuItem.DropDownOpening, Sub(sender, e) RaiseEvent DropDown(Me, New CancelEventArgs)
@@ -157,6 +157,8 @@ Namespace Controls.Bars
             End Get
             Set(ByVal Value As Shortcut)
                 MenuItem.ShortcutKeys = CType(Value, Keys)
+                ' Mono takes up the shortcut of an item in a closed menu only when the item is placed.
+                If MenuItem.Owner IsNot Nothing Then MenuItem.Owner.Items.Insert(MenuItem.Owner.Items.IndexOf(MenuItem), MenuItem)
             End Set
         End Property
 
@@ -168,6 +170,58 @@ Namespace Controls.Bars
                 MenuItem.Checked = Value
             End Set
         End Property
+    End Class
+
+    ''' <summary>
+    ''' The menu item behind a CommandBarButtonItem. On a toolbar, a button with a drop-down is two targets:
+    ''' the button raises Click, the arrow at its right opens the drop-down; a checked button is drawn
+    ''' pressed. Its shortcut runs only while the item is shown.
+    ''' </summary>
+    Friend Class ButtonMenuItem
+        Inherits ToolStripMenuItem
+
+        Private Const ArrowWidth As Integer = 10
+        Private ArrowPressed As Boolean
+
+        Private ReadOnly Property OnToolBar As Boolean
+            Get
+                Return TypeOf Owner Is CommandBar AndAlso CType(Owner, CommandBar).Style = CommandBarStyle.ToolBar
+            End Get
+        End Property
+
+        Private ReadOnly Property HasArrow As Boolean
+            Get
+                Return OnToolBar AndAlso HasDropDownItems
+            End Get
+        End Property
+
+        Public Overrides Function GetPreferredSize(ByVal constrainingSize As Size) As Size
+            Return MyBase.GetPreferredSize(constrainingSize) + New Size(If(HasArrow, ArrowWidth, 0), 0)
+        End Function
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            ' Mono hands on the point in the bar's coordinates.
+            ArrowPressed = HasArrow AndAlso e.X >= Bounds.Right - ArrowWidth
+            If ArrowPressed OrElse Not HasArrow Then MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            If Not ArrowPressed Then MyBase.OnClick(e)
+            ArrowPressed = False
+        End Sub
+
+        Protected Overrides Function ProcessCmdKey(ByRef m As Message, ByVal keyData As Keys) As Boolean
+            Return Available AndAlso MyBase.ProcessCmdKey(m, keyData)
+        End Function
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            If OnToolBar AndAlso Checked Then
+                e.Graphics.FillRectangle(SystemBrushes.ControlLightLight, New Rectangle(Point.Empty, Size))
+                ControlPaint.DrawBorder3D(e.Graphics, New Rectangle(Point.Empty, Size), Border3DStyle.Sunken)
+            End If
+            MyBase.OnPaint(e)
+            If HasArrow Then Owner.Renderer.DrawArrow(New ToolStripArrowRenderEventArgs(e.Graphics, Me, New Rectangle(Width - ArrowWidth, 0, ArrowWidth, Height), ForeColor, ArrowDirection.Down))
+        End Sub
     End Class
 
     Public Class CommandBarComboItem
@@ -275,6 +329,14 @@ Namespace Controls.Bars
             End Set
         End Property
 
+        ''' <summary>Whether the bar is set to show, while its form is shown or not.</summary>
+        Friend Shown As Boolean = True
+
+        Protected Overrides Sub SetVisibleCore(ByVal Value As Boolean)
+            Shown = Value
+            MyBase.SetVisibleCore(Value)
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             SuspendLayout()
         End Sub
@@ -299,6 +361,24 @@ Namespace Controls.Bars
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             Visible = True
+        End Sub
+
+        ''' <summary>
+        ''' Puts the shown bars of each row side by side in the order of their Position, below the rows
+        ''' before it; the dock is as high as those rows.
+        ''' </summary>
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            Dim Top As Integer = 0
+            For Each Row In Controls.OfType(Of CommandBar)().Where(Function(Bar) Bar.Shown).GroupBy(Function(Bar) Bar.RowNumber).OrderBy(Function(Bars) Bars.Key)
+                Dim Left As Integer = 0
+                For Each Bar As CommandBar In Row.OrderBy(Function(Placed) Placed.Position)
+                    Bar.Location = New Point(Left, Top)
+                    Left += Bar.Width
+                Next
+                Top += Row.Max(Function(Bar) Bar.Height)
+            Next
+            Height = Top
         End Sub
     End Class
 

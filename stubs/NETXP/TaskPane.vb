@@ -4,6 +4,19 @@ Namespace Controls.TaskPane
     Public Class XPTaskPane
         Inherits Panel
         Public Property ColorTable As NETXP.Library.IColorTable
+
+        ''' <summary>
+        ''' The caption colour of the pane's colour table, or of the system's colours when it has none; the
+        ''' labels on the pane take it too.
+        ''' </summary>
+        Public Overrides Property BackColor As Color
+            Get
+                Return If(ColorTable, NETXP.Library.ColorTables.Dynamic).Colors(0)
+            End Get
+            Set(ByVal Value As Color)
+                MyBase.BackColor = Value
+            End Set
+        End Property
     End Class
 
     ''' <summary>A group with its caption (Image and Text) drawn in a band along its top.</summary>
@@ -16,6 +29,8 @@ Namespace Controls.TaskPane
 
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw, True)
+            ' The group's body keeps the control colour, not its pane's caption colour.
+            BackColor = SystemColors.Control
         End Sub
 
         Public Property Image As Image

@@ -93,7 +93,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ListAndPageFillTheirPanesAsTheWindowResizes()
+    Public Sub ListAndPageFillTheirPanesAsTheWindowOrLeftPaneChanges()
         Start()
         Window.Size = New Drawing.Size(1200, 800)
         Application.DoEvents()
@@ -103,6 +103,13 @@ Public Class MainWindowTests
         Assert.Equal(Window.ItemsPane.Width - 5, Window.ItemsHeader.Right)
         Assert.Equal({Window.BrowserPane.Width - 5, Window.BrowserPane.Height - 9}, {Window.BrowserControl.Right, Window.BrowserControl.Bottom})
         Assert.Equal(Window.BrowserPane.Width - 5, Window.BrowserHeader.Right)
+
+        ' The right pane changes size with the window's size unchanged.
+        For Each Shown As Boolean In {False, True}
+            Click(Window.Menu_View_ShowLeftPanel)
+            Assert.Equal(Shown, Window.LeftPane.Visible)
+            Assert.Equal({Window.ItemsPane.Width - 5, Window.BrowserPane.Width - 5}, {Window.ItemsList.Right, Window.BrowserControl.Right})
+        Next
     End Sub
 
     <Fact>

@@ -117,9 +117,9 @@ Partial Public Class MainWindow
     ''' <summary>
     ''' Keeps the items pane at ItemsPanePercentageUsed of the right pane, the items list, the page
     ''' and their headers filling their panes to the designer's margins (5 right, 8 and 9 below), and
-    ''' the lists' second column filling their width.
+    ''' the lists' second column filling their width, as the window or the right pane changes size.
     ''' </summary>
-    Private Sub MainWindow_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub MainWindow_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize, RightPane.Resize
         If ItemsPane Is Nothing Then Exit Sub
         ItemsPane.Height = CInt(RightPane.Height * ItemsPanePercentageUsed / 100)
         ItemsHeader.Width = ItemsPane.Width - ItemsHeader.Left - 5

@@ -343,6 +343,13 @@ Public Class DBTests
         Assert.Contains("Unknown", Html)
         Assert.Contains("href=""http://127.0.0.1/news/Story""", Html)
         Assert.DoesNotContain("$", Html)
+
+        ' An item without an author fails, and leaves neither the page file nor the database open.
+        Scalar("UPDATE Items SET Author = NULL WHERE ItemID = @p0", ItemID("Story"))
+        DBFunctions.RetrieveData.RetrieveItem(ItemID("Story"), "http://127.0.0.1/news/Story", "Test")
+        Assert.True(DBFunctions.RetrieveData.RetrieveItemError)
+        IO.File.Open(Page, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
+        Scalar("UPDATE Items SET Author = '' WHERE ItemID = @p0", ItemID("Story"))
     End Sub
 
     <Fact>

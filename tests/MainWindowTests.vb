@@ -13,8 +13,10 @@ Public Class MainWindowTests
         Answers.WhenShown(Of Welcome)(
             Sub(Wizard)
                 Wizard.News(1).Link = Server.Url("/first.xml")
-                Wizard.News(1).Checked = True
                 Wizard.WW_cmdNext.PerformClick()
+                ' The channel is chosen, then ticked with its selection unchanged, as the space bar does.
+                Wizard.WW_lstChannels.SelectedIndex = 0
+                Wizard.WW_lstChannels.SetItemChecked(0, True)
                 Wizard.WW_cmdNext.PerformClick()
                 Dialogs.WaitFor(Function() Wizard.WW_cmdNext.Enabled, 30)
                 Wizard.WW_cmdNext.PerformClick()
@@ -68,13 +70,49 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub EnclosureMenuServesTheOpenArticleAndBlocksUnsafeTypes()
+        StartInChannel(RssItem("Setup", "Mon, 02 Nov 2026 10:00:00 GMT", "<enclosure url=""http://127.0.0.1/SETUP.EXE"" length=""1"" type=""application/octet-stream"" />") &
+                       RssItem("Song", "Sun, 01 Nov 2026 10:00:00 GMT", "<enclosure url=""song.mp3"" length=""1"" type=""audio/mpeg"" />"))
+        Window.objPreferencesWindow.PW_chkAdvanced_BlockAccessToUnsafeEnclosures.Checked = True
+        Dim Enclosures As ToolStripDropDownItem = CType(Window.Browser_EnclosureButton.ToolItem, ToolStripDropDownItem)
+
+        Window.ItemsList.Items(0).Selected = True
+        Click(Window.ItemsList)
+        Enclosures.ShowDropDown()
+        Assert.False(Window.Browser_AttachmentItem.Enabled)
+        Enclosures.HideDropDown()
+
+        Window.ItemsList.Items(0).Selected = False
+        Window.ItemsList.Items(1).Selected = True
+        Click(Window.ItemsList)
+        Assert.Contains("Text of Song", Window.BrowserControl.Text)
+        Assert.Equal("song.mp3 (audio/mpeg)", Window.Browser_AttachmentItem.Text)
+
+        ' With no row selected, the menu still serves the article on the page.
+        Window.ItemsList.SelectedItems.Clear()
+        Enclosures.ShowDropDown()
+        Assert.True(Window.Browser_AttachmentItem.Enabled)
+        Enclosures.HideDropDown()
+
+        Click(Window.SearchTab)
+        Assert.False(Window.Browser_EnclosureButton.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub SearchListsMatchingItems()
         AddNewsChannel()
         Start()
 
         Click(Window.SearchTab)
+        Window.SearchTextbox.Text = "er"
+        Window.SearchButton.PerformClick()
+        Window.ItemsList.Items(1).Selected = True
+        Click(Window.ItemsList)
         Window.SearchTextbox.Text = "uar"
         Window.SearchButton.PerformClick()
+        ' The article opened from the first results is not among these, so Mail has none to send.
+        Click(Window.Browser_MailButton)
+        Assert.Equal(-1, Window.CurrentItemListIndex)
 
         Assert.True(Window.SearchPanel.Visible)
         Assert.Equal("» New Search", Window.QuickLinkLabel1.Text)
@@ -193,7 +231,13 @@ Public Class MainWindowTests
         Answers.WhenShown(Of AddNewChannel)(
             Sub(Wizard)
                 Wizard.ANC_optEnterURL.Checked = True
+                Dim Focused As Control = Wizard.ActiveControl
+                Assert.True(CBool(GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Wizard, {Keys.Tab})))
+                Assert.NotSame(Focused, Wizard.ActiveControl)
                 Wizard.ANC_cmdNextButton.PerformClick()
+                Wizard.ANC_txtEnterFeedURL.Text = "https://127.0.0.1:1/feed.xml"
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Assert.Equal("https://127.0.0.1:1/feed.xml", Wizard.ANC_txtEnterFeedURL.Text)
                 Wizard.ANC_txtEnterFeedURL.Text = Server.Url("/other.xml")
                 Wizard.ANC_cmdNextButton.PerformClick()
                 TitleShown = Wizard.ANC_txtEnterFeedTitle.Text
@@ -215,27 +259,32 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AddNewChannelWizardFindsAPagesFeeds()
         Server.Pages("/other.xml") = RssFeed("Other Feed", RssItem("Story", "Mon, 02 Nov 2026 10:00:00 GMT"))
-        Server.Pages("/site") = "<html><head><link rel=""alternate"" type=""application/rss+xml"" title=""Site News"" href=""" & Server.Url("/other.xml") & """></head><body></body></html>"
+        Server.Pages("/blog/") = "<html><head><link rel=""alternate"" type=""application/rss+xml"" title=""Tom's Site"" href=""/other.xml"">" &
+            "<link rel=""alternate"" type=""application/atom+xml"" href=""/atom.xml""></head><body></body></html>"
         AddNewsChannel()
         Start()
         Window.ChannelCategoriesCombo.SelectedIndex = 0
-        Dim Found As String = ""
+        Dim Found As String() = {}
         Answers.WhenShown(Of AddNewChannel)(
             Sub(Wizard)
                 Wizard.ANC_optCheckWebsite.Checked = True
                 Wizard.ANC_cmdNextButton.PerformClick()
-                Wizard.ANC_txtEnterWebsiteURL.Text = Server.Url("/site")
+                Wizard.ANC_txtEnterWebsiteURL.Text = "https://127.0.0.1:1/blog/"
                 Wizard.ANC_cmdNextButton.PerformClick()
-                Found = Wizard.ANC_lvwWebfeedsFound.Items(0).Text
+                Assert.Equal("https://127.0.0.1:1/blog/", Wizard.ANC_txtEnterWebsiteURL.Text)
+                Wizard.ANC_txtEnterWebsiteURL.Text = Server.Url("/blog/")
+                Wizard.ANC_cmdNextButton.PerformClick()
+                Found = Wizard.ANC_lvwWebfeedsFound.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
                 Wizard.ANC_lvwWebfeedsFound.Items(0).Selected = True
                 Wizard.ANC_cmdNextButton.PerformClick()
+                Assert.Equal(Server.Url("/other.xml"), Wizard.ANC_txtEnterFeedURL.Text)
                 Wizard.ANC_cmdNextButton.PerformClick()
                 Wizard.ANC_cmdNextButton.PerformClick()
             End Sub)
 
         Click(Window.Menu_File_New_NewChannel)
 
-        Assert.Equal("Site News", Found)
+        Assert.Equal({"Tom's Site", "Unknown"}, Found)
         Assert.Equal({"Daily (3)", "Other Feed (1)"}, Window.ChannelList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
     End Sub
 

@@ -10,12 +10,17 @@ Public Class MenuTests
     Public Sub NewCategoryAddsAndSelectsIt()
         StartInChannel()
         Answers.WhenShown(Of AddNewCategory)(Sub(d)
+                                                  ' Enter on the empty name, then the release of the Enter that closes its message.
+                                                  For Each Handler As String In {"OnKeyDown", "OnKeyUp", "OnKeyUp"}
+                                                      GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.NC_txtCategoryName, {New KeyEventArgs(Keys.Enter)})
+                                                  Next
                                                   d.NC_txtCategoryName.Text = "Science"
                                                   d.NC_cmdOk.PerformClick()
                                               End Sub)
 
         Click(Window.Menu_File_New_NewCategory)
 
+        Assert.Equal({"Please, enter a name for your category first!"}, Answers.Messages)
         Assert.Equal({"News", "Sports", "Science"}, Window.ChannelCategoriesCombo.Items.Cast(Of String))
         Assert.Equal("Science", Window.ChannelCategoriesCombo.Text)
     End Sub

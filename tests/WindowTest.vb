@@ -26,12 +26,12 @@ Public MustInherit Class WindowTest
         Return Window
     End Function
 
-    ''' <summary>A category "News" with the channel /feed.xml (three items), added before the start.</summary>
-    Protected Sub AddNewsChannel()
-        Server.Pages("/feed.xml") = RssFeed("Daily",
+    ''' <summary>A category "News" with the channel /feed.xml (three items, or the items given), added before the start.</summary>
+    Protected Sub AddNewsChannel(Optional ByVal Items As String = Nothing)
+        Server.Pages("/feed.xml") = RssFeed("Daily", If(Items,
             RssItem("Winter", "Wed, 31 Dec 2025 10:00:00 GMT") &
             RssItem("January", "Mon, 05 Jan 2026 10:00:00 GMT", "<enclosure url=""http://127.0.0.1/a.mp3"" length=""1"" type=""audio/mpeg"" />", "Other") &
-            RssItem("November", "Mon, 02 Nov 2026 10:00:00 GMT"))
+            RssItem("November", "Mon, 02 Nov 2026 10:00:00 GMT")))
         Dim Setup As New DB.Functions
         Setup.ManageFeeds.AddNewCategory("News")
         Setup.ManageFeeds.AddNewCategory("Sports")
@@ -40,8 +40,8 @@ Public MustInherit Class WindowTest
     End Sub
 
     ''' <summary>Starts, then chooses the category News and the channel Daily.</summary>
-    Protected Function StartInChannel() As MainWindow
-        AddNewsChannel()
+    Protected Function StartInChannel(Optional ByVal Items As String = Nothing) As MainWindow
+        AddNewsChannel(Items)
         Start()
         Window.ChannelCategoriesCombo.SelectedIndex = 0
         Window.ChannelList.Items(0).Selected = True

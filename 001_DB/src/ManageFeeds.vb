@@ -316,6 +316,7 @@ Public Class ManageFeeds
       PurgeChannel(ChannelID, "DB.Functions.ManageFeeds.UpdateChannel.PurgeChannel")
 
     Catch
+      UpdateChannelError = True
       InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & vbCr & _
                                                                                                   "Error: (" & Err.Number & ") " & Err.Description & vbCr & _
                                                                                                   "Caller: " & Caller & vbCr & _

@@ -100,8 +100,12 @@ Public Class RetrieveData
         If InstanceReferences.QueriesClass.ReadFromDatabaseError = True Then
             RetrieveChannelPropertiesError = True
             Return Nothing
+        ElseIf DBReader.Read() = False Then
+            ' No channel has this ID (any more).
+            RetrieveChannelPropertiesError = True
+            InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.RetrieveData.RetrieveChannelProperties")
+            Return Nothing
         Else
-            DBReader.Read()
             ChannelPropertiesArray(UBound(ChannelPropertiesArray)).ChannelURL = DBReader.Item("ChannelURL")
             ChannelPropertiesArray(UBound(ChannelPropertiesArray)).Title = DBReader.Item("Title")
             ChannelPropertiesArray(UBound(ChannelPropertiesArray)).TTL = DBReader.Item("TTL")
@@ -136,6 +140,11 @@ Public Class RetrieveData
                   "WHERE I.ItemID = SN.ItemID AND SN.CategoryID = SNC.CategoryID AND I.MarkAsRead = False " & _
                   "GROUP BY SNC.CategoryID"
         DBReader = InstanceReferences.QueriesClass.ReadFromDatabase(myQuery, "DB.Functions.RetrieveData.RetrieveStickyNewsCategoryList.CountUnreadItems")
+        If InstanceReferences.QueriesClass.ReadFromDatabaseError = True Then
+            RetrieveStickyNewsCategoryListError = True
+            Return
+        End If
+
         Do While DBReader.Read = True
             For i As Integer = LBound(StickyNewsCategoryListArray) To UBound(StickyNewsCategoryListArray)
                 If StickyNewsCategoryListArray(i).CategoryID = DBReader.Item("'CategoryID'") Then StickyNewsCategoryListArray(i).UnreadItems = DBReader.Item("'UnreadItems'")
@@ -262,6 +271,7 @@ Public Class RetrieveData
         Else
             Dim strAuthor As String
             Dim strItemPath As String
+            Dim TemplateWriter As StreamWriter
 
             DBReader.Read()
             Try
@@ -273,7 +283,7 @@ Public Class RetrieveData
 
                 'Preparing the loaded template for use as an RSS template
                 strItemPath = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\" & DBReader.Item("ItemID") & ".html"
-                Dim TemplateWriter As StreamWriter = File.CreateText(strItemPath)
+                TemplateWriter = File.CreateText(strItemPath)
                 If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseName", "", "Software\WelnoTro\Settings", False) = "" Or InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("LicenseKey", "", "Software\WelnoTro\Settings", False) = "" Then
                     If ItemID Mod 7 = 0 Then
                         tmpItem = Replace(tmpItem, "$title$", "<marquee BGColor=""silver"" behavior=""alternate""><font color=""maroon"">WelnoTro must be registered in order to continue using it after 21 days.</font></marquee>" & "<br><br>" & DBReader.Item("Title"))
@@ -299,6 +309,9 @@ Public Class RetrieveData
                 TemplateWriter.Close()
             Catch
                 RetrieveItemError = True
+                ' A failure part way leaves neither the page file nor the database open.
+                If Not (TemplateWriter Is Nothing) Then TemplateWriter.Close()
+                InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.RetrieveData.RetrieveItem")
 				InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
                                     "Error: (" & CStr(Err.Number) & ") " & Err.Description & Chr(13) & _
                                     "Caller: " & Caller & Chr(13) & _
@@ -311,6 +324,7 @@ Public Class RetrieveData
 
     Public Function RetrieveMinTTL(ByVal CategoryID As Integer, ByVal Caller As String) As Long
         Dim MinTTLQuery As String
+        RetrieveMinTTLError = False
         If CategoryID <> Nothing Then
             MinTTLQuery = "SELECT MIN(C.TTL) AS 'MinTTL' " & Chr(13) & _
                           "FROM Channels C " & Chr(13) & _

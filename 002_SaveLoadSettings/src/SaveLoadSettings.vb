@@ -27,7 +27,7 @@ Public Class SaveSettings
             ' CreateSubKey wins over any value; an empty StringValue stores DWORDValue as an
             ' integer, so an empty string is never saved.
             If CreateSubKey <> "" Then
-                MyKey.CreateSubKey(CreateSubKey)
+                MyKey.CreateSubKey(CreateSubKey).Close()
             ElseIf StringValue <> "" Then
                 MyKey.SetValue(Key, StringValue)
             Else

@@ -17,9 +17,10 @@ Public Class AddNewCategory
 
 #Region "Create New Category"
 
-    Private Sub NC_txtCategoryName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NC_txtCategoryName.KeyUp
+    Private Sub NC_txtCategoryName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NC_txtCategoryName.KeyDown
         ' Key code 13 is Enter. The form sets no AcceptButton, so this gives Enter the same path
-        ' as the Ok button.
+        ' as the Ok button. It runs on the key's press: the release of an Enter that closed a
+        ' message box comes back to this box and must not run it again.
         If e.KeyCode = 13 Then
             NC_cmdOk_Click(sender, e)
         End If

@@ -30,6 +30,9 @@ Partial Class AddNewChannel
             If ANC_cmdCancelButton.Enabled Then ANC_cmdCancelButton_Click("", EventArgs.Empty)
         ElseIf KeyData = Keys.Enter Then
             If ANC_cmdNextButton.Enabled Then ANC_cmdNextButton_Click("", EventArgs.Empty)
+        Else
+            ' Tab, the arrow keys and the rest move the focus as in any dialog.
+            Return MyBase.ProcessDialogKey(KeyData)
         End If
     End Function
     Private Sub ANC_lblHelpLink_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ANC_lblHelpLink.LinkClicked
@@ -82,7 +85,7 @@ Partial Class AddNewChannel
                 ANC_txtEnterFeedURL.SelectAll()
                 ANC_CheckForUrlsTimer.Enabled = True
             ElseIf CurrentWizardStep = 1 Then
-                If Mid(ANC_txtEnterFeedURL.Text, 1, 7) <> "http://" And Mid(ANC_txtEnterFeedURL.Text, 1, 2) <> "\\" Then ANC_txtEnterFeedURL.Text = "http://" & ANC_txtEnterFeedURL.Text
+                If Mid(ANC_txtEnterFeedURL.Text, 1, 7) <> "http://" And Mid(ANC_txtEnterFeedURL.Text, 1, 8) <> "https://" And Mid(ANC_txtEnterFeedURL.Text, 1, 2) <> "\\" Then ANC_txtEnterFeedURL.Text = "http://" & ANC_txtEnterFeedURL.Text
                 ANC_lblConnecting.Visible = True
                 ANC_cmdNextButton.Enabled = False
                 ' DoEvents lets the label and disabled button repaint before the blocking fetch.
@@ -134,7 +137,7 @@ Partial Class AddNewChannel
                 ANC_txtEnterWebsiteURL.SelectAll()
                 ANC_CheckForUrlsTimer.Enabled = True
             ElseIf CurrentWizardStep = 1 Then
-                If Mid(ANC_txtEnterWebsiteURL.Text, 1, 7) <> "http://" And Mid(ANC_txtEnterWebsiteURL.Text, 1, 2) <> "\\" Then ANC_txtEnterWebsiteURL.Text = "http://" & ANC_txtEnterWebsiteURL.Text
+                If Mid(ANC_txtEnterWebsiteURL.Text, 1, 7) <> "http://" And Mid(ANC_txtEnterWebsiteURL.Text, 1, 8) <> "https://" And Mid(ANC_txtEnterWebsiteURL.Text, 1, 2) <> "\\" Then ANC_txtEnterWebsiteURL.Text = "http://" & ANC_txtEnterWebsiteURL.Text
                 ANC_lblSearchingWebsite.Visible = True
                 ANC_cmdNextButton.Enabled = False
                 Application.DoEvents()
@@ -234,6 +237,11 @@ Partial Class AddNewChannel
             ANC_txtEnterWebsiteURL.Focus()
             SearchRSSFeedsOnWebsiteError = True
             Exit Sub
+        Finally
+            ' The page is read whole, so the connection is released here, read or not.
+            If Not (StreamReader Is Nothing) Then StreamReader.Close()
+            If Not (Webpage Is Nothing) Then Webpage.Close()
+            WC.Dispose()
         End Try
         Try
             Dim TitlePosition, URLPosition As Integer, CompleteChannelTitle, CompleteChannelUrl As String, CharPosition As Integer = InStr(WebpageContent, "<link")
@@ -247,10 +255,12 @@ Partial Class AddNewChannel
                     'Search for title
                     TitlePosition = InStr(PartOfWebpage, "title=")
                     ' The offset of 7 skips the six characters of title= plus the opening quote.
-                    ' The value ends at the first single quote if there is one, otherwise at the
-                    ' first double quote.
+                    ' The value ends at the next quote of the kind that opened it; a tag without
+                    ' title= gives "Unknown".
                     CompleteChannelTitle = Mid(PartOfWebpage, TitlePosition + 7)
-                    If InStr(CompleteChannelTitle, "'") > 0 Then
+                    If TitlePosition = 0 Then
+                        CompleteChannelTitle = "Unknown"
+                    ElseIf Mid(PartOfWebpage, TitlePosition + 6, 1) = "'" And InStr(CompleteChannelTitle, "'") > 0 Then
                         CompleteChannelTitle = Mid(CompleteChannelTitle, 1, InStr(CompleteChannelTitle, "'") - 1)
                     ElseIf InStr(CompleteChannelTitle, """") > 0 Then
                         CompleteChannelTitle = Mid(CompleteChannelTitle, 1, InStr(CompleteChannelTitle, """") - 1)
@@ -267,9 +277,8 @@ Partial Class AddNewChannel
                     Else
                         CompleteChannelUrl = "http://"
                     End If
-                    ' A root-relative href is appended to the URL exactly as typed, including any
-                    ' path it already has.
-                    If CompleteChannelUrl.StartsWith("/") Then CompleteChannelUrl = URL & CompleteChannelUrl
+                    ' A root-relative href is appended to the typed URL's scheme and host.
+                    If CompleteChannelUrl.StartsWith("/") Then CompleteChannelUrl = New Uri(URL).GetLeftPart(UriPartial.Authority) & CompleteChannelUrl
                     If CompleteChannelUrl <> "http://" Then
                         FoundItem = ANC_lvwWebfeedsFound.Items.Add(CompleteChannelTitle)
                         FoundItem.SubItems.Add(CompleteChannelUrl)

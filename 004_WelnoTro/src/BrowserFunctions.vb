@@ -40,7 +40,8 @@ Public Class BrowserFunctions
     Public Sub Mail(ByVal Subject As String, ByVal Body As String)
         On Error Resume Next
 
-        System.Diagnostics.Process.Start("mailto:?subject=" & Subject & "&body=" & Body)
+        ' Each value is percent-encoded, so an "&", "#", "%" or line break in it stays in it.
+        System.Diagnostics.Process.Start("mailto:?subject=" & Uri.EscapeDataString(Subject) & "&body=" & Uri.EscapeDataString(Body))
     End Sub
 
     Public Sub Print(ByVal BrowserControl As AxSHDocVw.AxWebBrowser)

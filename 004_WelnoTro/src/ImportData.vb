@@ -47,6 +47,7 @@ Public Class ImportData
         ' throws here, after the list and image list were already cleared.
         Dim Icon As New System.Drawing.Icon(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\Default.ico")
         Dim Bmp As System.Drawing.Image = Icon.ToBitmap
+        Icon.Dispose()
 
         ' The default icon must be added first so it takes index 0, which every fallback below
         ' relies on.
@@ -65,6 +66,7 @@ Public Class ImportData
                     Icon = New System.Drawing.Icon(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\" & CStr(MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i).ChannelID) & ".ico")
 
                     Bmp = Icon.ToBitmap
+                    Icon.Dispose()
 
                     MainWindowClass.ChannelsImageList.Images.Add(Bmp)
                     ' Icons are appended in row order, so this is the image just added. With the
@@ -99,6 +101,9 @@ Public Class ImportData
 
     Public Sub PlaceItemsListIntoListview(ByVal ChannelID As Integer, ByVal StickyNewsID As Integer, ByVal CategoryFilter As String, ByVal OutputListview As ListView, Optional ByVal SearchMode As Boolean = False, Optional ByVal SearchQuery As String = "")
         OutputListview.Items.Clear()
+        ' The array is read anew, so no row stands for the open article any more.
+        MainWindowClass.CurrentItemListIndex = -1
+        MainWindowClass.Browser_EnclosureButton.Enabled = False
 
         ' ChannelID wins over StickyNewsID, which wins over SearchMode. If none applies, nothing
         ' is retrieved and the list is filled from the current ItemsListArray.

@@ -76,6 +76,7 @@ Partial Public Class MainWindow
             ' Clear browser
             BrowserControl.Navigate("about:blank")
             CurrentItemListIndex = -1
+            Browser_EnclosureButton.Enabled = False
         End If
     End Sub
     ''' <summary>
@@ -167,7 +168,7 @@ Partial Public Class MainWindow
                 End If
             End If
 
-            ItemsList.EndUpdate()
+            ItemsList.BeginUpdate()
             ' Walks the selection from last to first, so each removal leaves the positions of the
             ' selected rows still to visit unchanged. A forward loop would skip or misaddress rows
             ' as the selection shrinks.
@@ -203,6 +204,9 @@ Partial Public Class MainWindow
                 ItemsList.Items.RemoveAt(ItemsList.SelectedItems(i).Index)
             Next i
             ItemsList.EndUpdate()
+            ' The rows have moved, so no row stands for the open article any more.
+            CurrentItemListIndex = -1
+            Browser_EnclosureButton.Enabled = False
         End If
     End Sub
     ''' <summary>
@@ -234,6 +238,8 @@ Partial Public Class MainWindow
 
             ' Remove all items from listview
             ItemsList.Items.Clear()
+            CurrentItemListIndex = -1
+            Browser_EnclosureButton.Enabled = False
         End If
     End Sub
     Private Sub Menu_Edit_Delete_DeleteFromStickyNews_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_Delete_DeleteFromStickyNews.Click, ItemsContextMenu_DeleteFromStickyNews.Click
@@ -268,6 +274,8 @@ Partial Public Class MainWindow
                 ' Remove item from listview
                 ItemsList.Items.RemoveAt(ItemsList.SelectedItems(i).Index)
             Next i
+            CurrentItemListIndex = -1
+            Browser_EnclosureButton.Enabled = False
         End If
     End Sub
     Private Sub Menu_Edit_RenameCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Edit_RenameCategory.Click

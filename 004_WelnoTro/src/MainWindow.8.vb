@@ -142,7 +142,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub SearchTextbox_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles SearchTextbox.KeyUp
+    Private Sub SearchTextbox_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles SearchTextbox.KeyDown
         If e.KeyCode = Keys.Enter Then
             Call SearchButton_Click(sender, e)
         End If
@@ -176,6 +176,7 @@ Partial Public Class MainWindow
         ItemsList.Items.Clear()
         BrowserControl.Navigate("about:blank")
         CurrentItemListIndex = -1
+        Browser_EnclosureButton.Enabled = False
 
         If ChannelCategoriesCombo.SelectedIndex <> -1 Then
             'Place channellist back into listview
@@ -199,6 +200,7 @@ Partial Public Class MainWindow
         ItemsList.Items.Clear()
         BrowserControl.Navigate("about:blank")
         CurrentItemListIndex = -1
+        Browser_EnclosureButton.Enabled = False
 
         'Place StickyNewsCategoryList into listview
         Call InstanceReferences.ImportDataClass.PlaceStickyNewsCategoryListIntoListview(StickyNewsCategoryList)
@@ -220,6 +222,7 @@ Partial Public Class MainWindow
         ItemsList.Items.Clear()
         BrowserControl.Navigate("about:blank")
         CurrentItemListIndex = -1
+        Browser_EnclosureButton.Enabled = False
 
         'Define default search parameters
         SearchTextbox.Text = ""
@@ -242,6 +245,7 @@ Partial Public Class MainWindow
             ItemsList.Items.Clear()
             BrowserControl.Navigate("about:blank")
             CurrentItemListIndex = -1
+            Browser_EnclosureButton.Enabled = False
             'Define default search parameters
             SearchTextbox.Text = ""
             SearchTextbox.Focus()
@@ -299,18 +303,16 @@ Partial Public Class MainWindow
                 If DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureUrl <> "" Then
                     Browser_EnclosureButton.Enabled = True
                     Dim strURL As String = StrReverse(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureUrl)
-                    ' If the URL has no "/", InStr returns 0 and Mid gets a length of -1 and
-                    ' throws. The empty Catch then skips the rest of this click, including the
-                    ' navigation.
-                    Browser_AttachmentItem.Text = StrReverse(Mid(strURL, 1, InStr(strURL, "/") - 1)) & " (" & DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureType & ")"
+                    ' The file name after the last "/"; a URL without one is a file name as a whole.
+                    Browser_AttachmentItem.Text = StrReverse(Mid(strURL, 1, InStr(strURL & "/", "/") - 1)) & " (" & DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureType & ")"
                 Else
                     Browser_EnclosureButton.Enabled = False
                 End If
 
                 'Display HTML page of item in BrowserControl
                 BrowserControl.Navigate(DBFunctions.RetrieveData.RetrieveItem(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).ItemID, DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).Link, "ReaderApp.MainWindow.ItemsList.ItemsList_Click"))
-                ' Set only after navigation succeeds. The mail button relies on this index to find
-                ' the open article.
+                ' Set only after navigation succeeds. The mail and enclosure buttons rely on this
+                ' index to find the open article.
                 CurrentItemListIndex = ItemsList.SelectedItems(0).Index
             End If
         Catch
@@ -357,16 +359,15 @@ Partial Public Class MainWindow
     End Sub
 
     Private Sub Browser_EnclosureButton_DropDown(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Browser_EnclosureButton.DropDown
-        'Generate strings
-        Dim strReversed As String = StrReverse(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureUrl)
-        Dim strExtensionTemp As String = StrReverse(Mid(strReversed, 1, InStr(strReversed, "/") - 1))
-        ' Takes the last four characters, e.g. "song.mp3" gives ".mp3". Only dotted three-letter
-        ' extensions can match the list below.
-        Dim strExtension As String = Mid(strExtensionTemp, Len(strExtensionTemp) - 3)
+        'Generate strings (of the open article, whose page the button belongs to)
+        Dim strReversed As String = StrReverse(DBFunctions.RetrieveData.ItemsListArray(CurrentItemListIndex + 1).EnclosureUrl)
+        Dim strExtensionTemp As String = StrReverse(Mid(strReversed, 1, InStr(strReversed & "/", "/") - 1))
+        ' From the file name's last dot, in lower case, e.g. "SONG.MP3" gives ".mp3".
+        Dim strExtension As String = LCase(Mid("." & strExtensionTemp, InStrRev("." & strExtensionTemp, ".")))
 
         If objPreferencesWindow.PW_chkAdvanced_BlockAccessToUnsafeEnclosures.Checked = True Then
             'Disable button
-            If strExtension = ".exe" Or strExtension = ".bat" Or strExtension = ".com" Or strExtension = ".scr" Or strExtension = ".pif" Or strExtension = ".vbs" Then
+            If Array.IndexOf(New String() {".exe", ".bat", ".com", ".scr", ".pif", ".vbs", ".cmd", ".msi", ".js", ".jse", ".vbe", ".wsf", ".wsh", ".hta", ".cpl", ".reg", ".lnk", ".jar", ".ps1"}, strExtension) <> -1 Then
                 Browser_AttachmentItem.Enabled = False
             Else
                 Browser_AttachmentItem.Enabled = True
@@ -375,7 +376,7 @@ Partial Public Class MainWindow
     End Sub
 
     Private Sub Browser_AttachmentItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Browser_AttachmentItem.Click
-        BrowserControl.Navigate(DBFunctions.RetrieveData.ItemsListArray(ItemsList.SelectedItems(0).Index + 1).EnclosureUrl)
+        BrowserControl.Navigate(DBFunctions.RetrieveData.ItemsListArray(CurrentItemListIndex + 1).EnclosureUrl)
     End Sub
 
     Private Sub Browser_GoButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Browser_AddressBar.Click, Browser_GoButton.Click

@@ -21,7 +21,7 @@ Public Class MoveChannel
         MC_lblMoveChannel.Text = "Move Channel: " & MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(MainWindowClass.CurrentChannelsListIndex + 1).Title
     End Sub
 
-    Private Sub MC_cmbChooseNewFeedCategory_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MC_cmbChooseNewFeedCategory.KeyUp
+    Private Sub MC_cmbChooseNewFeedCategory_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MC_cmbChooseNewFeedCategory.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The form sets no accept button, so Enter reaches Ok only through this handler.
             Call MC_cmdOk_Click(sender, e)

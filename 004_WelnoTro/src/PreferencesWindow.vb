@@ -15,8 +15,8 @@ Public Class PreferencesWindow
     End Sub
 
     ''' <summary>
-    ''' Only HideTrayIcon is read back here; every other control starts at its designer value,
-    ''' such as 30 minutes and 100 items.
+    ''' Only HideTrayIcon is read back here; the main window's Load has already set every control
+    ''' from the saved settings, or left it at its designer value, such as 30 minutes and 100 items.
     ''' </summary>
     Private Sub PreferencesWindow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 

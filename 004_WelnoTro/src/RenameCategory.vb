@@ -27,7 +27,7 @@ Public Class RenameCategory
     ''' No accept button is set on the form, so Enter is handled here and runs the same code as
     ''' clicking Ok.
     ''' </summary>
-    Private Sub RC_txtNewCategoryName_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RC_txtNewCategoryName.KeyUp
+    Private Sub RC_txtNewCategoryName_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RC_txtNewCategoryName.KeyDown
 
         'On enter key
         If e.KeyCode = Keys.Return Then

@@ -59,11 +59,10 @@ Public Class UpdateWindow
             Me.Invoke(New MethodInvoker(Sub() MsgBox("WelnoTro was unable to update one or more channels.", MsgBoxStyle.Critical)))
         Else
             Me.Invoke(New MethodInvoker(Sub() MsgBox("All channels have been updated succesfully!", MsgBoxStyle.Information)))
+            Dim objWriter As System.IO.StreamWriter
+            objWriter = System.IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\up-2-date.twn")
+            objWriter.Close()
         End If
-
-        Dim objWriter As System.IO.StreamWriter
-        objWriter = System.IO.File.CreateText(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\up-2-date.twn")
-        objWriter.Close()
 
         Me.Invoke(New MethodInvoker(AddressOf Close))
     End Sub

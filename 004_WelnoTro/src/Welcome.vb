@@ -235,18 +235,19 @@ skip:
         End If
     End Sub
 
-    Private Sub WW_lstChannels_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles WW_lstChannels.SelectedValueChanged
-        ' The + 1 maps the list position back to the array slot, as in PlaceChannelsInListbox.
-        If WW_cmbCategories.SelectedIndex = 0 Then : News(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 1 Then : Business(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 2 Then : TechnologyAndScience(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 3 Then : ComputersAndInternet(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 4 Then : Entertainment(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 5 Then : CarsAndBikes(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 6 Then : Sport(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 7 Then : Downloads(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 8 Then : FunAndWeblogs(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
-        ElseIf WW_cmbCategories.SelectedIndex = 9 Then : Podcasts(WW_lstChannels.SelectedIndex + 1).Checked = WW_lstChannels.GetItemChecked(WW_lstChannels.SelectedIndex)
+    Private Sub WW_lstChannels_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles WW_lstChannels.ItemCheck
+        ' Each tick, by mouse, key or code, is stored as it is made. The + 1 maps the list position
+        ' back to the array slot, as in PlaceChannelsInListbox.
+        If WW_cmbCategories.SelectedIndex = 0 Then : News(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 1 Then : Business(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 2 Then : TechnologyAndScience(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 3 Then : ComputersAndInternet(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 4 Then : Entertainment(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 5 Then : CarsAndBikes(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 6 Then : Sport(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 7 Then : Downloads(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 8 Then : FunAndWeblogs(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
+        ElseIf WW_cmbCategories.SelectedIndex = 9 Then : Podcasts(e.Index + 1).Checked = (e.NewValue = CheckState.Checked)
         End If
     End Sub
 
@@ -259,7 +260,7 @@ skip:
 
         Dim DBFunctions As DB.Functions = New DB.Functions
         Me.Invoke(New MethodInvoker(Sub() WW_ProgressBar.Maximum = 41))
-        For intCategoryLoop = 0 To WW_cmbCategories.Items.Count - 1
+        For intCategoryLoop = 0 To CInt(Me.Invoke(New Func(Of Integer)(Function() WW_cmbCategories.Items.Count))) - 1
             ' Setting SelectedIndex raises SelectedIndexChanged, which loads CurrentCategory
             ' and sets the combo Text used as the category name. The inner loop depends on
             ' this.
@@ -269,7 +270,7 @@ skip:
                     ' A category is added once, and only when it has at least one ticked
                     ' channel.
                     If intPreviousCategoryIndex <> intCategoryLoop Then
-                        DBFunctions.ManageFeeds.AddNewCategory(WW_cmbCategories.Text)
+                        DBFunctions.ManageFeeds.AddNewCategory(CStr(Me.Invoke(New Func(Of String)(Function() WW_cmbCategories.Text))))
                         ' The second AddNewChannel below takes its CategoryID from the last
                         ' entry of CategoryListArray, so the list is reloaded after
                         ' AddNewCategory.

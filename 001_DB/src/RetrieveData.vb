@@ -309,13 +309,13 @@ Public Class RetrieveData
                 TemplateWriter.Close()
             Catch
                 RetrieveItemError = True
-                ' A failure part way leaves neither the page file nor the database open.
-                If Not (TemplateWriter Is Nothing) Then TemplateWriter.Close()
-                InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.RetrieveData.RetrieveItem")
 				InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
                                     "Error: (" & CStr(Err.Number) & ") " & Err.Description & Chr(13) & _
                                     "Caller: " & Caller & Chr(13) & _
                                     "Source: DB.Functions.RetrieveData.RetrieveItem")
+                ' A failure part way leaves neither the page file nor the database open.
+                If Not (TemplateWriter Is Nothing) Then TemplateWriter.Close()
+                InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.RetrieveData.RetrieveItem")
             End Try
 
             Return strItemPath

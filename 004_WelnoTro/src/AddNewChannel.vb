@@ -289,8 +289,6 @@ Partial Class AddNewChannel
                 WebpageContent = Mid(WebpageContent, CharPosition + 1)
                 CharPosition = InStr(WebpageContent, "<link")
             Loop While CharPosition > 0
-            If Not (Webpage Is Nothing) Then Webpage.Close()
-            If Not (StreamReader Is Nothing) Then StreamReader.Close()
         Catch
         End Try
     End Sub

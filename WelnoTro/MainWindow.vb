@@ -1,5 +1,5 @@
 Imports RSS.Functions
-Imports Database.Functions
+Imports DB.Functions
 Imports SaveLoadSettings.Functions
 Imports AxSHDocVw
 Imports SHDocVw

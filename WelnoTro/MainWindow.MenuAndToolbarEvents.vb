@@ -1,7 +1,6 @@
 Imports System.ComponentModel
 
 Imports NETXP.Library
-Imports NETXP.Win32
 Imports NETXP.Controls
 Imports NETXP.Controls.Bars
 Imports NETXP.Controls.TaskPane

@@ -6,6 +6,8 @@ Imports System.Xml.XPath
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.ComponentModel
+Imports System.XML
+Imports System.Timers
 
 Partial Public Class MainWindow
     Inherits System.Windows.Forms.Form

@@ -18,11 +18,11 @@ Public Class ManageFeeds
   Public MarkChannelAsReadUnreadError As Boolean
   Public MarkItemAsReadUnreadError As Boolean
   Public RemoveCategoryError As Boolean
-  Public RemoveFeedError As Boolean
+  Public RemoveChannelError As Boolean
   Public RemoveItemError As Boolean
   Public RemoveAllItemsError As Boolean
   Public RemoveFromStickyNewsError As Boolean
-  Public RenameFeedError As Boolean
+  Public RenameCategoryError As Boolean
   Public RenameStickyNewsCategoryError As Boolean
   Public MoveChannelError As Boolean
 
@@ -608,7 +608,7 @@ Public Class ManageFeeds
     Dim sQuery As String
     Dim OleDbReader As OleDbDataReader
 
-    RemoveFeedError = False
+    RemoveChannelError = False
 
     sQuery = "DELETE FROM Channels C " & _
              "WHERE C.ChannelID = " & ChannelID
@@ -616,7 +616,7 @@ Public Class ManageFeeds
     InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.ManageFeeds.RemoveChannel")
 
     If InstanceReferences.QueriesClass.ExecuteNonQueryError = True Then
-      RemoveFeedError = True
+      RemoveChannelError = True
     End If
 
     'Remove FavIcon from cache
@@ -688,7 +688,7 @@ Public Class ManageFeeds
     Dim sQuery As String
     Dim OleDbReader As OleDbDataReader
 
-    RenameFeedError = False
+    RenameCategoryError = False
 
     sQuery = "UPDATE ChannelCategories CC " & _
              "SET CC.Category = '" & Replace(NewName, "'", "''") & "' " & _
@@ -697,7 +697,7 @@ Public Class ManageFeeds
     InstanceReferences.QueriesClass.CloseDatabase("DB.Functions.ManageFeeds.RenameCategory")
 
     If InstanceReferences.QueriesClass.ExecuteNonQueryError = True Then
-      RenameFeedError = True
+      RenameCategoryError = True
     End If
 
   End Function

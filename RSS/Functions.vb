@@ -95,7 +95,7 @@ Public Class Parser
     Public Enclosures() As Structures.sEnclosures
 
     Public ParseRSSFeedError As Boolean
-    Public ConvertRSSToATOMError As Boolean
+    Public ConvertATOMToRSSError As Boolean
 
     Public Sub New()
 
@@ -174,7 +174,7 @@ Public Class Parser
                             ' call with an empty URL. The recursive call resets all result
                             ' fields and deletes the converted file. Exit Function still runs
                             ' the Finally below, which removes the original file.
-                            ParseRSSFeed("", ConvertRSSToATOM(InputFile, InputFile & ".rss", "RSS.Functions.Parser.ATOMFeed"), "RSS.Functions.Parser.ATOMFeed")
+                            ParseRSSFeed("", ConvertATOMToRSS(InputFile, InputFile & ".rss", "RSS.Functions.Parser.ATOMFeed"), "RSS.Functions.Parser.ATOMFeed")
 
                             Exit Function
 
@@ -500,10 +500,10 @@ Public Class Parser
     End Function
 
     ''' <summary>
-    ''' Returns OutputFile on success. On failure it returns Nothing, sets ConvertRSSToATOMError
+    ''' Returns OutputFile on success. On failure it returns Nothing, sets ConvertATOMToRSSError
     ''' and logs the error.
     ''' </summary>
-    Public Function ConvertRSSToATOM(ByVal InputFile As String, ByVal OutputFile As String, ByVal Caller As String)
+    Public Function ConvertATOMToRSS(ByVal InputFile As String, ByVal OutputFile As String, ByVal Caller As String)
 
         Dim xslt As New System.Xml.Xsl.XslTransform
         Dim xsettings As New System.Xml.XmlReaderSettings
@@ -512,7 +512,7 @@ Public Class Parser
         xsettings.DtdProcessing = System.Xml.DtdProcessing.Parse
         xsettings.XmlResolver = Nothing
 
-        ConvertRSSToATOMError = False
+        ConvertATOMToRSSError = False
 
         Try
 
@@ -531,16 +531,16 @@ Public Class Parser
 
             End Using
 
-            ConvertRSSToATOM = OutputFile
+            ConvertATOMToRSS = OutputFile
 
         Catch
 
-            ConvertRSSToATOMError = True
+            ConvertATOMToRSSError = True
 
             InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
                                                                                                         "Error: (" & Err.Number & ") " & Err.Description & Chr(13) & _
                                                                                                    "Caller: " & Caller & Chr(13) & _
-                                                                                                   "Source: RSS.Functions.Parser.ConvertRSSToATOM")
+                                                                                                   "Source: RSS.Functions.Parser.ConvertATOMToRSS")
 
         End Try
 

@@ -144,7 +144,7 @@ Partial Class AddNewChannel
                 SearchWebfeedsOnWebsite(ANC_txtEnterWebsiteURL.Text)
                 ANC_lblSearchingWebsite.Visible = False
                 ANC_cmdNextButton.Enabled = True
-                If SearchRSSFeedsOnWebsiteError = False Then
+                If SearchWebfeedsOnWebsiteError = False Then
                     ' When no feeds are found, Next stays disabled, so the only way on is
                     ' Previous.
                     If ANC_lvwWebfeedsFound.Items.Count = 0 Then
@@ -220,10 +220,10 @@ Partial Class AddNewChannel
             ANC_cmdCancelButton.Enabled = False
         End If
     End Sub
-    Dim SearchRSSFeedsOnWebsiteError As Boolean
+    Dim SearchWebfeedsOnWebsiteError As Boolean
     Public Sub SearchWebfeedsOnWebsite(ByVal URL As String)
         Dim WC As New WebClient, Webpage As Stream, WebpageContent As String, PartOfWebpage As String, CloseChar As Integer, FoundItem As ListViewItem, StreamReader As StreamReader
-        SearchRSSFeedsOnWebsiteError = False
+        SearchWebfeedsOnWebsiteError = False
         ANC_lvwWebfeedsFound.Items.Clear()
         Try
             WC.Headers.Add("user-agent", "Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.1; .NET CLR 1.0.3705;)")
@@ -235,7 +235,7 @@ Partial Class AddNewChannel
         Catch
             MsgBox("WelnoTro was unable to connect to this website!" & vbCr & vbCr & "Possible Causes:" & vbCr & "-Your Internet Connection is unavailable." & vbCr & "-The entered URL is unavailable at the moment.", MsgBoxStyle.OKOnly + MsgBoxStyle.Critical)
             ANC_txtEnterWebsiteURL.Focus()
-            SearchRSSFeedsOnWebsiteError = True
+            SearchWebfeedsOnWebsiteError = True
             Exit Sub
         Finally
             ' The page is read whole, so the connection is released here, read or not.

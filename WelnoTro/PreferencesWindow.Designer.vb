@@ -32,7 +32,7 @@ Partial Class PreferencesWindow
         Me.PW_lblGeneral_Confirmations = New System.Windows.Forms.Label
         Me.PW_chkGeneral_RememberLastOpenedChannel = New System.Windows.Forms.CheckBox
         Me.PW_lblGeneral_Miscellaneous = New System.Windows.Forms.Label
-        Me.PW_lblGeneral_TrapApp = New System.Windows.Forms.Label
+        Me.PW_lblGeneral_TrayApp = New System.Windows.Forms.Label
         Me.PW_chkGeneral_HideTrayIcon = New System.Windows.Forms.CheckBox
         Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.PW_chkReading_AutomaticallyMarkChannelAsRead = New System.Windows.Forms.CheckBox
@@ -92,7 +92,7 @@ Partial Class PreferencesWindow
         Me.TabPage1.Controls.Add(Me.PW_lblGeneral_Confirmations)
         Me.TabPage1.Controls.Add(Me.PW_chkGeneral_RememberLastOpenedChannel)
         Me.TabPage1.Controls.Add(Me.PW_lblGeneral_Miscellaneous)
-        Me.TabPage1.Controls.Add(Me.PW_lblGeneral_TrapApp)
+        Me.TabPage1.Controls.Add(Me.PW_lblGeneral_TrayApp)
         Me.TabPage1.Controls.Add(Me.PW_chkGeneral_HideTrayIcon)
         Me.TabPage1.Location = New System.Drawing.Point(4, 25)
         Me.TabPage1.Name = "TabPage1"
@@ -145,15 +145,15 @@ Partial Class PreferencesWindow
         Me.PW_lblGeneral_Miscellaneous.TabIndex = 8
         Me.PW_lblGeneral_Miscellaneous.Text = "Miscellaneous"
         '
-        'PW_lblGeneral_TrapApp
+        'PW_lblGeneral_TrayApp
         '
-        Me.PW_lblGeneral_TrapApp.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.PW_lblGeneral_TrapApp.ForeColor = System.Drawing.Color.Navy
-        Me.PW_lblGeneral_TrapApp.Location = New System.Drawing.Point(8, 8)
-        Me.PW_lblGeneral_TrapApp.Name = "PW_lblGeneral_TrapApp"
-        Me.PW_lblGeneral_TrapApp.Size = New System.Drawing.Size(344, 16)
-        Me.PW_lblGeneral_TrapApp.TabIndex = 1
-        Me.PW_lblGeneral_TrapApp.Text = "Tray Application"
+        Me.PW_lblGeneral_TrayApp.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PW_lblGeneral_TrayApp.ForeColor = System.Drawing.Color.Navy
+        Me.PW_lblGeneral_TrayApp.Location = New System.Drawing.Point(8, 8)
+        Me.PW_lblGeneral_TrayApp.Name = "PW_lblGeneral_TrayApp"
+        Me.PW_lblGeneral_TrayApp.Size = New System.Drawing.Size(344, 16)
+        Me.PW_lblGeneral_TrayApp.TabIndex = 1
+        Me.PW_lblGeneral_TrayApp.Text = "Tray Application"
         '
         'PW_chkGeneral_HideTrayIcon
         '
@@ -459,7 +459,7 @@ Partial Class PreferencesWindow
     Friend WithEvents NC_lblWizardSubtitle As System.Windows.Forms.Label
     Friend WithEvents PW_chkAdvanced_BlockAccessToUnsafeEnclosures As System.Windows.Forms.CheckBox
     Friend WithEvents PW_lblAdvanced_Enclosures As System.Windows.Forms.Label
-    Friend WithEvents PW_lblGeneral_TrapApp As System.Windows.Forms.Label
+    Friend WithEvents PW_lblGeneral_TrayApp As System.Windows.Forms.Label
     Friend WithEvents PW_chkGeneral_HideTrayIcon As System.Windows.Forms.CheckBox
     Friend WithEvents PW_chkAdvanced_AlwaysUseExternalBrowserForHyperlinks As System.Windows.Forms.CheckBox
     Friend WithEvents PW_lblAdvanced_Browsing As System.Windows.Forms.Label

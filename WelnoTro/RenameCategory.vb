@@ -46,7 +46,7 @@ Public Class RenameCategory
 
             ' The rename reports failure only through this flag, so it is read right after the
             ' call.
-            If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.RenameFeedError = True Then
+            If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.RenameCategoryError = True Then
                 MsgBox("WelnoTro was unable to rename the selected category!" & vbCr & vbCr & "Possible Causes:" & vbCr & "-The category name already exists." & vbCr & "-The category name contains invalid characters.", MsgBoxStyle.Critical)
                 ' On failure the dialog stays open with the typed name so the user can correct it
                 ' and retry.

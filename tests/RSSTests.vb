@@ -52,7 +52,7 @@ Public Class RSSTests
 
         With RSSFunctions.Parser
             Assert.False(.ParseRSSFeedError)
-            Assert.False(.ConvertRSSToATOMError)
+            Assert.False(.ConvertATOMToRSSError)
             Assert.Equal("Atom News", .Channel.Title)
             Assert.Equal("http://127.0.0.1/atom/", .Channel.Link)
             Assert.Equal("Sub", .Channel.Description)

@@ -54,7 +54,7 @@ Public Class RetrieveData
 		Dim myQuery As String = "SELECT C.ChannelID AS 'ChannelID', C.ChannelUrl AS 'ChannelUrl', C.Title AS 'Title', C.Link AS 'Link' " & _
 		                        "FROM Channels AS C " & _
 		                        "WHERE C.CategoryID = " & CategoryID & _
-		                        " " & Chr(13) & "ORDER BY C.Title ASC, C.ChannelID ASC"
+		                        " " & vbCr & "ORDER BY C.Title ASC, C.ChannelID ASC"
 		Dim DBReader As OleDbDataReader = InstanceReferences.QueriesClass.ReadFromDatabase(myQuery, "DB.Functions.RetrieveData.RetrieveChannelList")
 		If InstanceReferences.QueriesClass.ReadFromDatabaseError = True Then
 			RetrieveChannelListError = True
@@ -309,9 +309,9 @@ Public Class RetrieveData
                 TemplateWriter.Close()
             Catch
                 RetrieveItemError = True
-				InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
-                                    "Error: (" & CStr(Err.Number) & ") " & Err.Description & Chr(13) & _
-                                    "Caller: " & Caller & Chr(13) & _
+				InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & vbCr & _
+                                    "Error: (" & Err.Number & ") " & Err.Description & vbCr & _
+                                    "Caller: " & Caller & vbCr & _
                                     "Source: DB.Functions.RetrieveData.RetrieveItem")
                 ' A failure part way leaves neither the page file nor the database open.
                 If Not (TemplateWriter Is Nothing) Then TemplateWriter.Close()
@@ -326,13 +326,13 @@ Public Class RetrieveData
         Dim MinTTLQuery As String
         RetrieveMinTTLError = False
         If CategoryID <> Nothing Then
-            MinTTLQuery = "SELECT MIN(C.TTL) AS 'MinTTL' " & Chr(13) & _
-                          "FROM Channels C " & Chr(13) & _
+            MinTTLQuery = "SELECT MIN(C.TTL) AS 'MinTTL' " & vbCr & _
+                          "FROM Channels C " & vbCr & _
                           "WHERE C.CategoryID = " & CategoryID & _
-                          " " & Chr(13) & "AND C.TTL <> 0"
+                          " " & vbCr & "AND C.TTL <> 0"
         Else
-            MinTTLQuery = "SELECT MIN(C.TTL) AS 'MinTTL' " & Chr(13) & _
-                          "FROM Channels C " & Chr(13) & _
+            MinTTLQuery = "SELECT MIN(C.TTL) AS 'MinTTL' " & vbCr & _
+                          "FROM Channels C " & vbCr & _
                           "WHERE C.TTL <> 0"
         End If
 
@@ -359,10 +359,10 @@ Public Class RetrieveData
 
 		If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("DisableFilters", False, "Software\WelnoTro\Settings", False) = False Then
 			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideReadNewsItems", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart = "AND I.MarkAsRead = False "
-			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsOlderThan1Day", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= Chr(13) & "AND DateDiff('d', I.PubDate, Now()) <= 1 "
-			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsOlderThan1Week", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= Chr(13) & "AND DateDiff('d', I.PubDate, Now()) <= 7 "
-			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideStickyNewsItems", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= Chr(13) & "AND I.ItemID NOT IN(SELECT SN.ItemID FROM StickyNews SN WHERE SN.ItemID = I.ItemID) "
-			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsWithoutEnclosures", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= Chr(13) & "AND I.ItemID IN (SELECT IE.ItemID FROM ItemEnclosures IE WHERE IE.ItemID = I.ItemID) "
+			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsOlderThan1Day", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= vbCr & "AND DateDiff('d', I.PubDate, Now()) <= 1 "
+			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsOlderThan1Week", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= vbCr & "AND DateDiff('d', I.PubDate, Now()) <= 7 "
+			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideStickyNewsItems", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= vbCr & "AND I.ItemID NOT IN(SELECT SN.ItemID FROM StickyNews SN WHERE SN.ItemID = I.ItemID) "
+			If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("HideNewsItemsWithoutEnclosures", False, "Software\WelnoTro\Settings", False) = True Then AdditionalQueryPart &= vbCr & "AND I.ItemID IN (SELECT IE.ItemID FROM ItemEnclosures IE WHERE IE.ItemID = I.ItemID) "
 		End If
 
 		If InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.LoadSettings.LoadSetting("SortTitle", False, "Software\WelnoTro\Settings", False) = True Then

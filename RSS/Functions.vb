@@ -416,10 +416,10 @@ Public Class Parser
 
             ParseRSSFeedError = True
 
-            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
-                                                                                                        "Error: (" & Err.Number & ") " & Err.Description & Chr(13) & _
-                                                                                                   "URL: " & URL & Chr(13) & _
-                                                                                                   "Caller: " & Caller & Chr(13) & _
+            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & vbCr & _
+                                                                                                        "Error: (" & Err.Number & ") " & Err.Description & vbCr & _
+                                                                                                   "URL: " & URL & vbCr & _
+                                                                                                   "Caller: " & Caller & vbCr & _
                                                                                                    "Source: RSS.Functions.Parser.ParseRSSFeed")
 
         Finally
@@ -537,9 +537,9 @@ Public Class Parser
 
             ConvertATOMToRSSError = True
 
-            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
-                                                                                                        "Error: (" & Err.Number & ") " & Err.Description & Chr(13) & _
-                                                                                                   "Caller: " & Caller & Chr(13) & _
+            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & vbCr & _
+                                                                                                        "Error: (" & Err.Number & ") " & Err.Description & vbCr & _
+                                                                                                   "Caller: " & Caller & vbCr & _
                                                                                                    "Source: RSS.Functions.Parser.ConvertATOMToRSS")
 
         End Try
@@ -580,7 +580,6 @@ Public Class Download
     Public Function DownloadXMLFile(ByVal URL As String, ByVal Caller As String) As String
 
         Dim cDownload As New System.Net.WebClient
-        Dim str_DownloadedFile As String
         Dim str_OutputFile As String
 
         DownloadXMLFileError = False
@@ -598,23 +597,21 @@ Public Class Download
 
             DownloadXMLFileError = True
 
-            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & Chr(13) & _
-                                                                                                     "Error: (" & Err.Number & ") " & Err.Description & Chr(13) & _
-                                                                                                     "Details:" & Chr(13) & _
-                                                                                                     "-" & URL & Chr(13) & _
-                                                                                                     "-" & ex.Message & Chr(13) & _
+            InstanceReferences.FunctionsClass.SaveLoadSettingsFunctions.SaveSettings.SaveEntryToLOGFile("*** Error ***" & vbCr & _
+                                                                                                     "Error: (" & Err.Number & ") " & Err.Description & vbCr & _
+                                                                                                     "Details:" & vbCr & _
+                                                                                                     "-" & URL & vbCr & _
+                                                                                                     "-" & ex.Message & vbCr & _
                                                                                                      "-" & ex.Source & _
-                                                                                                     "-" & Chr(13) & _
-                                                                                                     "Caller: " & Caller & Chr(13) & _
+                                                                                                     "-" & vbCr & _
+                                                                                                     "Caller: " & Caller & vbCr & _
                                                                                                      "Source: RSS.Functions.Download.DownloadXMLFile")
 
         End Try
 
         cDownload = Nothing
 
-        str_DownloadedFile = str_OutputFile
-
-        Return str_DownloadedFile
+        Return str_OutputFile
 
     End Function
 

@@ -21,7 +21,7 @@ Public Class AddNewCategory
         ' Key code 13 is Enter. The form sets no AcceptButton, so this gives Enter the same path
         ' as the Ok button. It runs on the key's press: the release of an Enter that closed a
         ' message box comes back to this box and must not run it again.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             NC_cmdOk_Click(sender, e)
         End If
     End Sub
@@ -43,8 +43,8 @@ Public Class AddNewCategory
 
             If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.AddNewCategoryError = True Then
 
-                MsgBox("WelnoTro was unable to add a new category!" & Chr(13) & _
-                       Chr(13) & "Possible Causes:" & Chr(13) & "-The category name already exists." & Chr(13) & _
+                MsgBox("WelnoTro was unable to add a new category!" & vbCr & _
+                       vbCr & "Possible Causes:" & vbCr & "-The category name already exists." & vbCr & _
                        "-The category name contains invalid characters.", MsgBoxStyle.Critical)
                 NC_txtCategoryName.Focus()
 
@@ -87,7 +87,7 @@ Public Class AddNewCategory
 
         Else
 
-            MsgBox("Please, enter a name for your category first!", 48)
+            MsgBox("Please, enter a name for your category first!", MsgBoxStyle.Exclamation)
             NC_txtCategoryName.Focus()
 
         End If

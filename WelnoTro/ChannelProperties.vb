@@ -20,7 +20,7 @@ Public Class ChannelProperties
         'Verify whether an error occured while retreiving the array
         If InstanceReferences.MainWindowClass.DBFunctions.RetrieveData.RetrieveChannelPropertiesError = True Then
             'An error occured in the function, let the user know:
-            MsgBox("WelnoTro was unable to retrieve your channel properties!" & Chr(13) & Chr(13) & "Possible Causes:" & Chr(13) & "-Your database could not be found." _
+            MsgBox("WelnoTro was unable to retrieve your channel properties!" & vbCr & vbCr & "Possible Causes:" & vbCr & "-Your database could not be found." _
             , MsgBoxStyle.Critical)
             'Close Channel Properties window
             CP_cmdClose_Click(sender, e)
@@ -58,7 +58,7 @@ Public Class ChannelProperties
         'Verify whether an error occured while updating the channel properties
         If InstanceReferences.MainWindowClass.DBFunctions.ManageFeeds.UpdateChannelPropertiesError = True Then
             'There was an error. Show the user a message letting them know the action failed.
-            MsgBox("WelnoTro was unable to update your channel properties!" & Chr(13) & Chr(13) & "Possible Causes:" & Chr(13) & "-The Channel URL already exists." & Chr(13) & "-The Channel URL contains invalid characters or is empty." & Chr(13) & "-The Channel Title contains invalid characters." & Chr(13) & "-Your database could not be found." _
+            MsgBox("WelnoTro was unable to update your channel properties!" & vbCr & vbCr & "Possible Causes:" & vbCr & "-The Channel URL already exists." & vbCr & "-The Channel URL contains invalid characters or is empty." & vbCr & "-The Channel Title contains invalid characters." & vbCr & "-Your database could not be found." _
             , MsgBoxStyle.Critical)
         Else
             'No error occurred. Refresh the channel list.

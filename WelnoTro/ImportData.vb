@@ -59,11 +59,11 @@ Public Class ImportData
             NewItem = OutputListview.Items.Add("")
 
             ' The icon file is named after the channel ID, for example channel 42 reads 42.ico.
-            IcoFile = New IO.FileInfo(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\" & CStr(MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i).ChannelID) & ".ico")
+            IcoFile = New IO.FileInfo(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\" & MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i).ChannelID & ".ico")
 
             If IcoFile.Exists Then
                 Try
-                    Icon = New System.Drawing.Icon(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\" & CStr(MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i).ChannelID) & ".ico")
+                    Icon = New System.Drawing.Icon(System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\WelnoTro\Cache\ChannelIcons\" & MainWindowClass.DBFunctions.RetrieveData.ChannelListArray(i).ChannelID & ".ico")
 
                     Bmp = Icon.ToBitmap
                     Icon.Dispose()
@@ -167,7 +167,7 @@ Public Class ImportData
     Public Sub PlaceItemsCategoryListIntoComboBox(ByVal ChannelID As Integer, ByVal StickyNewsID As Integer, ByVal OutputCombo As NETXP.Controls.Bars.CommandBarComboItem, Optional ByVal SearchMode As Boolean = False, Optional ByVal SearchQuery As String = "")
         'We need to make sure we dont trigger any "filters" later on when changing the selectedindex
         OutputCombo.Combo.Items.Clear()
-        ' Marks the default selection below as made by code. It is reset at 192, so it holds that
+        ' Marks the default selection below as made by code. It is reset just after, so it holds that
         ' value only during this step.
         OutputCombo.Tag = "CatchClickEvent"
 

@@ -221,7 +221,7 @@ Partial Public Class MainWindow
         If ItemsList.Items.Count <> 0 Then
             ' Display confirmation
             If objPreferencesWindow.PW_lstGeneral_Confirmations.GetItemChecked(5) = True Then
-                If MsgBox("Are you sure you would like to delete all items?" & Microsoft.VisualBasic.Chr(13) & "Note: hidden items (due to filters) will also be deleted.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then
+                If MsgBox("Are you sure you would like to delete all items?" & vbCr & "Note: hidden items (due to filters) will also be deleted.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then
                     Exit Sub
                 End If
             End If
@@ -444,7 +444,7 @@ Partial Public Class MainWindow
         End If
         ' The Boolean is saved in its string form, "True" or "False", under the application's
         ' settings key.
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowLeftPanel", CType(Menu_View_ShowLeftPanel.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowLeftPanel", Menu_View_ShowLeftPanel.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Sub Menu_View_Toolbars_ShowStandardToolbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_Toolbars_ShowStandardToolbar.Click
         If Menu_View_Toolbars_ShowStandardToolbar.Checked = True Then
@@ -454,7 +454,7 @@ Partial Public Class MainWindow
             Menu_View_Toolbars_ShowStandardToolbar.Checked = True
             StandardToolbar.Visible = True
         End If
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowStandardToolbar", CType(Menu_View_Toolbars_ShowStandardToolbar.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowStandardToolbar", Menu_View_Toolbars_ShowStandardToolbar.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Sub Menu_View_Toolbars_ShowFilterToolbar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_Toolbars_ShowFilterToolbar.Click
         If Menu_View_Toolbars_ShowFilterToolbar.Checked = True Then
@@ -464,7 +464,7 @@ Partial Public Class MainWindow
             Menu_View_Toolbars_ShowFilterToolbar.Checked = True
             FilterToolbar.Visible = True
         End If
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowFilterToolbar", CType(Menu_View_Toolbars_ShowFilterToolbar.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("ShowFilterToolbar", Menu_View_Toolbars_ShowFilterToolbar.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Private Sub Menu_View_Sort_Title_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortTitle.Click, Menu_View_Sort_Title.Click
         ' Title and date sort exclude each other. Both keys are rewritten so the saved pair
@@ -474,8 +474,8 @@ Partial Public Class MainWindow
         FilterToolbar_SortButton_SortTitle.Checked = True
         FilterToolbar_SortButton_SortDate.Checked = False
 
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", Menu_View_Sort_Title.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", Menu_View_Sort_Date.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Sort_Date_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortDate.Click, Menu_View_Sort_Date.Click
@@ -484,8 +484,8 @@ Partial Public Class MainWindow
         FilterToolbar_SortButton_SortTitle.Checked = False
         FilterToolbar_SortButton_SortDate.Checked = True
 
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", CType(Menu_View_Sort_Title.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", CType(Menu_View_Sort_Date.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortTitle", Menu_View_Sort_Title.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDate", Menu_View_Sort_Date.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Sort_Descending_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_SortButton_SortDescending.Click, Menu_View_Sort_Descending.Click
@@ -493,14 +493,14 @@ Partial Public Class MainWindow
         ' they agreed before. The menu item's state is the one saved.
         Menu_View_Sort_Descending.Checked = Not Menu_View_Sort_Descending.Checked
         FilterToolbar_SortButton_SortDescending.Checked = Not FilterToolbar_SortButton_SortDescending.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDescending", CType(Menu_View_Sort_Descending.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("SortDescending", Menu_View_Sort_Descending.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideReadNewsItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideReadNewsItems.Click, Menu_View_Filters_HideReadNewsItems.Click
         ' Same paired toggle as the sort order; the menu item's state is the one saved.
         Menu_View_Filters_HideReadNewsItems.Checked = Not Menu_View_Filters_HideReadNewsItems.Checked
         FilterToolbar_FiltersButton_HideReadNewsItems.Checked = Not FilterToolbar_FiltersButton_HideReadNewsItems.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideReadNewsItems", CType(Menu_View_Filters_HideReadNewsItems.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideReadNewsItems", Menu_View_Filters_HideReadNewsItems.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideNewsItemsOlderThan1Day_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideNewsItemsOlderThan1Day.Click, Menu_View_Filters_HideNewsItemsOlderThan1Day.Click
@@ -528,7 +528,7 @@ Partial Public Class MainWindow
     Private Sub Menu_View_Filters_HideStickyNewsItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideStickyNewsItems.Click, Menu_View_Filters_HideStickyNewsItems.Click
         Menu_View_Filters_HideStickyNewsItems.Checked = Not Menu_View_Filters_HideStickyNewsItems.Checked
         FilterToolbar_FiltersButton_HideStickyNewsItems.Checked = Not FilterToolbar_FiltersButton_HideStickyNewsItems.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideStickyNewsItems", CType(Menu_View_Filters_HideStickyNewsItems.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideStickyNewsItems", Menu_View_Filters_HideStickyNewsItems.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_Filters_HideNewsItemsWithoutEnclosures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Click, Menu_View_Filters_HideNewsItemsWithoutAttachments.Click
@@ -536,7 +536,7 @@ Partial Public Class MainWindow
         FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Checked = Not FilterToolbar_FiltersButton_HideNewsItemsWithoutAttachments.Checked
         ' Saved under the key "HideNewsItemsWithoutEnclosures", not the Attachments name the
         ' controls use.
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsWithoutEnclosures", CType(Menu_View_Filters_HideNewsItemsWithoutAttachments.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("HideNewsItemsWithoutEnclosures", Menu_View_Filters_HideNewsItemsWithoutAttachments.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_View_ChannelProperties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_View_ChannelProperties.Click, ChannelsContextMenu_ChannelProperties.Click
@@ -552,7 +552,7 @@ Partial Public Class MainWindow
     ''' </summary>
     Private Sub FilterToolbar_DisableFiltersButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolbar_DisableFiltersButton.Click
         FilterToolbar_DisableFiltersButton.Checked = Not FilterToolbar_DisableFiltersButton.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("DisableFilters", CType(FilterToolbar_DisableFiltersButton.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("DisableFilters", FilterToolbar_DisableFiltersButton.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
         UpdateGUI.UpdateItemsListview()
     End Sub
     Private Sub Menu_Browse_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Browse_Back.Click
@@ -623,7 +623,7 @@ Partial Public Class MainWindow
     Private Sub Menu_File_WorkOffline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_WorkOffline.Click
         ' CheckForChannelUpdates reads the setting, BrowserControl_BeforeNavigate2 the check.
         Menu_File_WorkOffline.Checked = Not Menu_File_WorkOffline.Checked
-        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("WorkOffline", CType(Menu_File_WorkOffline.Checked, String), 0, "", "Software\WelnoTro\Settings", False, False)
+        SaveLoadSettingsFunctions.SaveSettings.SaveSetting("WorkOffline", Menu_File_WorkOffline.Checked, 0, "", "Software\WelnoTro\Settings", False, False)
     End Sub
     Private Sub Menu_File_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_File_Exit.Click
         Me.Close()

@@ -133,7 +133,7 @@ skip:
             End If
         Catch
             ' Loading goes on after this message, so the feed lists still load.
-            MsgBox("Unable to create directory structure!" & Chr(13) & "Please, re-install WelnoTro...", MsgBoxStyle.Critical)
+            MsgBox("Unable to create directory structure!" & vbCr & "Please, re-install WelnoTro...", MsgBoxStyle.Critical)
         End Try
 
         AddItemsToCategoryArray(News, "News")

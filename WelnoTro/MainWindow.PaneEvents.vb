@@ -372,6 +372,8 @@ Partial Public Class MainWindow
             Else
                 Browser_AttachmentItem.Enabled = True
             End If
+        Else
+            Browser_AttachmentItem.Enabled = True
         End If
     End Sub
 

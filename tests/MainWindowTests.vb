@@ -81,6 +81,12 @@ Public Class MainWindowTests
         Enclosures.ShowDropDown()
         Assert.False(Window.Browser_AttachmentItem.Enabled)
         Enclosures.HideDropDown()
+        ' Unticked, the box blocks nothing, not even the file it blocked a moment ago.
+        Window.objPreferencesWindow.PW_chkAdvanced_BlockAccessToUnsafeEnclosures.Checked = False
+        Enclosures.ShowDropDown()
+        Assert.True(Window.Browser_AttachmentItem.Enabled)
+        Enclosures.HideDropDown()
+        Window.objPreferencesWindow.PW_chkAdvanced_BlockAccessToUnsafeEnclosures.Checked = True
 
         Window.ItemsList.Items(0).Selected = False
         Window.ItemsList.Items(1).Selected = True
